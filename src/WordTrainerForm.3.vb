@@ -1,0 +1,440 @@
+Partial Public Class WordTrainerForm
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' Components are only released when called from Dispose(), not from the finalizer.
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+#End Region
+#Region " Worte "
+    Sub Zufallsverteilung1() 'Begriff ziehen
+        Randomize()
+        ' This gives a whole number from 1 to AnzahlItems. For example, with AnzahlItems = 30 and
+        ' Rnd() = 0.5, the result is Int(15) + 1 = 16.
+        iZufallswert = Int(AnzahlItems * Rnd()) + 1
+        ' A slot is only taken while Gegenstand is still empty, so at most one item is chosen per
+        ' call.
+        If iZufallswert = 1 And Gegenstand = "" Then
+            If GroupLabel1 = "" Then
+                ' An empty GroupLabel marks a slot that was already drawn. Check = False tells the
+                ' caller that this draw produced nothing.
+                Check = False
+            End If
+            If GroupLabel1 <> "" Then
+                ' Clearing GroupLabel1 takes the slot out of later draws, so each item is shown at
+                ' most once.
+                Gegenstand = CategoryName1 : Buffer = PicturePool1 : GroupLabel1 = "" : Check = True
+            End If
+
+        End If
+        If iZufallswert = 2 And Gegenstand = "" Then
+            If GroupLabel2 = "" Then
+                Check = False
+            End If
+            If GroupLabel2 <> "" Then
+                Gegenstand = CategoryName2 : Buffer = PicturePool2 : GroupLabel2 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 3 And Gegenstand = "" Then
+            If GroupLabel3 = "" Then
+                Check = False
+            End If
+            If GroupLabel3 <> "" Then
+                Buffer = PicturePool3 : Gegenstand = CategoryName3 : GroupLabel3 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 4 And Gegenstand = "" Then
+            If GroupLabel4 = "" Then
+                Check = False
+            End If
+            If GroupLabel4 <> "" Then
+                Gegenstand = CategoryName4 : Buffer = PicturePool4 : GroupLabel4 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 5 And Gegenstand = "" Then
+            If GroupLabel5 = "" Then
+                Check = False
+            End If
+            If GroupLabel5 <> "" Then
+                Gegenstand = CategoryName5 : Buffer = PicturePool5 : GroupLabel5 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 6 And Gegenstand = "" Then
+            If GroupLabel6 = "" Then
+                Check = False
+            End If
+            If GroupLabel6 <> "" Then
+                Gegenstand = CategoryName6 : Buffer = PicturePool6 : GroupLabel6 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 7 And Gegenstand = "" Then
+            If GroupLabel7 = "" Then
+                Check = False
+            End If
+            If GroupLabel7 <> "" Then
+                Gegenstand = CategoryName7 : Buffer = PicturePool7 : GroupLabel7 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 8 And Gegenstand = "" Then
+            If GroupLabel8 = "" Then
+                Check = False
+            End If
+            If GroupLabel8 <> "" Then
+                Gegenstand = CategoryName8 : Buffer = PicturePool8 : GroupLabel8 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 9 And Gegenstand = "" Then
+            If GroupLabel9 = "" Then
+                Check = False
+            End If
+            If GroupLabel9 <> "" Then
+                Gegenstand = CategoryName9 : Buffer = PicturePool9 : GroupLabel9 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 10 And Gegenstand = "" Then
+            If GroupLabel10 = "" Then
+                Check = False
+            End If
+            If GroupLabel10 <> "" Then
+                Gegenstand = CategoryName10 : Buffer = PicturePool10 : GroupLabel10 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 11 And Gegenstand = "" Then
+            If GroupLabel11 = "" Then
+                Check = False
+            End If
+            If GroupLabel11 <> "" Then
+                Gegenstand = CategoryName11 : Buffer = PicturePool11 : GroupLabel11 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 12 And Gegenstand = "" Then
+            If GroupLabel12 = "" Then
+                Check = False
+            End If
+            If GroupLabel12 <> "" Then
+                Gegenstand = CategoryName12 : Buffer = PicturePool12 : GroupLabel12 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 13 And Gegenstand = "" Then
+            If GroupLabel13 = "" Then
+                Check = False
+            End If
+            If GroupLabel13 <> "" Then
+                Buffer = PicturePool13 : Gegenstand = CategoryName13 : GroupLabel13 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 14 And Gegenstand = "" Then
+            If GroupLabel14 = "" Then
+                Check = False
+            End If
+            If GroupLabel14 <> "" Then
+                Gegenstand = CategoryName14 : Buffer = PicturePool14 : GroupLabel14 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 15 And Gegenstand = "" Then
+            If GroupLabel15 = "" Then
+                Check = False
+            End If
+            If GroupLabel15 <> "" Then
+                Gegenstand = CategoryName15 : Buffer = PicturePool15 : GroupLabel15 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 16 And Gegenstand = "" Then
+            If GroupLabel16 = "" Then
+                Check = False
+            End If
+            If GroupLabel16 <> "" Then
+                Gegenstand = CategoryName16 : Buffer = PicturePool16 : GroupLabel16 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 17 And Gegenstand = "" Then
+            If GroupLabel17 = "" Then
+                Check = False
+            End If
+            If GroupLabel17 <> "" Then
+                Gegenstand = CategoryName17 : Buffer = PicturePool17 : GroupLabel17 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 18 And Gegenstand = "" Then
+            If GroupLabel18 = "" Then
+                Check = False
+            End If
+            If GroupLabel18 <> "" Then
+                Gegenstand = CategoryName18 : Buffer = PicturePool18 : GroupLabel18 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 19 And Gegenstand = "" Then
+            If GroupLabel19 = "" Then
+                Check = False
+            End If
+            If GroupLabel19 <> "" Then
+                Gegenstand = CategoryName19 : Buffer = PicturePool19 : GroupLabel19 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 20 And Gegenstand = "" Then
+            If GroupLabel20 = "" Then
+                Check = False
+            End If
+            If GroupLabel20 <> "" Then
+                Gegenstand = CategoryName20 : Buffer = PicturePool20 : GroupLabel20 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 21 And Gegenstand = "" Then
+            If GroupLabel21 = "" Then
+                Check = False
+            End If
+            If GroupLabel21 <> "" Then
+                Gegenstand = CategoryName21 : Buffer = PicturePool21 : GroupLabel21 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 22 And Gegenstand = "" Then
+            If GroupLabel22 = "" Then
+                Check = False
+            End If
+            If GroupLabel22 <> "" Then
+                Gegenstand = CategoryName22 : Buffer = PicturePool22 : GroupLabel22 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 23 And Gegenstand = "" Then
+            If GroupLabel23 = "" Then
+                Check = False
+            End If
+            If GroupLabel23 <> "" Then
+                Buffer = PicturePool23 : Gegenstand = CategoryName23 : GroupLabel23 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 24 And Gegenstand = "" Then
+            If GroupLabel24 = "" Then
+                Check = False
+            End If
+            If GroupLabel24 <> "" Then
+                Gegenstand = CategoryName24 : Buffer = PicturePool24 : GroupLabel24 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 25 And Gegenstand = "" Then
+            If GroupLabel25 = "" Then
+                Check = False
+            End If
+            If GroupLabel25 <> "" Then
+                Gegenstand = CategoryName25 : Buffer = PicturePool25 : GroupLabel25 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 26 And Gegenstand = "" Then
+            If GroupLabel26 = "" Then
+                Check = False
+            End If
+            If GroupLabel26 <> "" Then
+                Gegenstand = CategoryName26 : Buffer = PicturePool26 : GroupLabel26 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 27 And Gegenstand = "" Then
+            If GroupLabel27 = "" Then
+                Check = False
+            End If
+            If GroupLabel27 <> "" Then
+                Gegenstand = CategoryName27 : Buffer = PicturePool27 : GroupLabel27 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 28 And Gegenstand = "" Then
+            If GroupLabel28 = "" Then
+                Check = False
+            End If
+            If GroupLabel28 <> "" Then
+                Gegenstand = CategoryName28 : Buffer = PicturePool28 : GroupLabel28 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 29 And Gegenstand = "" Then
+            If GroupLabel29 = "" Then
+                Check = False
+            End If
+            If GroupLabel29 <> "" Then
+                Gegenstand = GroupName29 : Buffer = PicturePool29 : GroupLabel29 = "" : Check = True
+            End If
+        End If
+        If iZufallswert = 30 And Gegenstand = "" Then
+            If GroupLabel30 = "" Then
+                Check = False
+            End If
+            If GroupLabel30 <> "" Then
+                Gegenstand = CategoryName30 : Buffer = PicturePool30 : GroupLabel30 = "" : Check = True
+            End If
+        End If
+
+    End Sub
+    Sub txtWort_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        ' Chr(13) is the Enter key, which submits the current word.
+        If e.KeyChar = Chr(13) Then
+            AnzeigeA()
+        End If
+
+    End Sub
+    Sub CheckEingabe()
+        If Prüfeingabe = True Then
+            If Checkname = False Then
+
+                ' If more than one level flag is true, the later check wins, so schwer overrides
+                ' mittel and mittel overrides leicht.
+                If leicht = True Then
+                    Phase = 6
+                End If
+                If mittel = True Then
+                    Phase = 3
+                End If
+                If schwer = True Then
+                    Phase = 0
+                End If
+                ' The input is compared against the prefix of the target with the same length. For
+                ' example, "Hau" against "Haus" compares Left("Haus", 3) = "Hau" and counts as
+                ' correct.
+                PlayIndex = Len(txtWort.Text)
+                If PlayIndex <= HitIndex Then
+                    If Microsoft.VisualBasic.Left(Gegenstand, PlayIndex) <> txtWort.Text Then
+                        LineTotal = LineTotal + 1
+                        Übergabe = True
+                        txtErgebnis.Text = txtErgebnis.Text & " " & txtWort.Text & ", "
+                        ' Once the list of wrong inputs grows past 70 characters, it is moved into
+                        ' ListBox1 as one line and the text box starts empty again.
+                        If Len(txtErgebnis.Text) > 70 Then
+                            ListBox1.Items.Add(txtErgebnis.Text)
+                            txtErgebnis.Text = ""
+                        End If
+                        ' Phase is the number of mismatches allowed before Fehlermeldung. With
+                        ' schwer, Phase is 0, so the first mismatch makes LineTotal 1 and goes
+                        ' straight to the error branch.
+                        If LineTotal <= Phase Then
+                            If Attempts = 1 Then
+                                ' The order of the three Attempts checks matters. On a second miss
+                                ' this block sets 2, the block for 0 is then skipped, and the
+                                ' check for 2 resets the cycle to 0 in the same call. If the block
+                                ' for 0 came first, one miss would run through two steps.
+                                Attempts = 2
+                                sndPlaySound(Laufwerk & "VTTN\Org\Ding.wav", 1)
+                                Fehlerzahl = Fehlerzahl + 1
+                                txtWort.Text = Microsoft.VisualBasic.Left(Gegenstand, PlayIndex)
+                                txtWort.SelectionStart = PlayIndex
+                            End If
+                            If Attempts = 0 Then
+                                Attempts = 1
+                                sndPlaySound(Laufwerk & "VTTN\Org\Ding.wav", 1)
+                                Fehlerzahl = Fehlerzahl + 1
+                                ' The first miss in a cycle only removes the last typed letter.
+                                ' The second miss replaces the input with the correct prefix of
+                                ' Gegenstand.
+                                txtWort.Text = Microsoft.VisualBasic.Left(txtWort.Text, PlayIndex - 1)
+                                If Zähler = txtWort.Text.Length Then
+                                    Microsoft.VisualBasic.Left(Gegenstand, PlayIndex)
+                                End If
+                                Zähler = txtWort.Text.Length
+                                txtWort.SelectionStart = PlayIndex
+                            End If
+                            If Attempts = 2 Then
+                                Attempts = 0
+                            End If
+                        Else
+
+                            sndPlaySound(Laufwerk & "VTTN\Org\Ding.wav", 1)
+                            Fehlermeldung()
+                        End If
+                    End If
+                End If
+                ' This also runs when the last typed letter was a mismatch, because it only tests
+                ' the length of the input.
+                If PlayIndex = HitIndex Then AnzeigeA()
+            End If
+        End If
+    End Sub
+    Sub PrüfName()
+        Dim Name As Object
+        Richtigzahl = 0
+        Attempt = 0
+        ' Dir with a pattern returns the first matching file name, and each later Dir() call
+        ' returns the next one. An empty string means there are no more matches.
+        Name = Dir("C:\*.txt")
+        ListBox1.Items.Clear()
+        If Name = Me.Name & ".txt" Then
+            FileOpen(1, "C:\" & Me.Name & ".txt", OpenMode.Input, Microsoft.VisualBasic.OpenAccess.Default)
+            ' Only the first two lines are read: the learner's name and then the level.
+            For ItemIndex = 1 To 2
+                If EOF(1) = False Then
+                    'Ausgabe von Vokabeln
+                    Zeile = LineInput(1)
+                    ' This strips one character from each end of the line, so "mittel" written in
+                    ' quotes becomes mittel. Each line therefore needs at least two characters.
+                    Zeile = Microsoft.VisualBasic.Left(Zeile, Len(Zeile) - 1)
+                    Zeile = Microsoft.VisualBasic.Right(Zeile, Len(Zeile) - 1)
+                    ListBox1.Items.Add(Zeile)
+                End If
+            Next
+            FileClose(1)
+            ' This skips the second comparison but still continues the Dir loop at Fertig.
+            GoTo Fertig
+        End If
+VErgleich:
+        Name = Dir()
+        If Name = Me.Name & ".txt" Then
+            FileOpen(1, Laufwerk & "VTTN\Org\" & Me.Name & ".txt", OpenMode.Input, Microsoft.VisualBasic.OpenAccess.Default)
+            For ItemIndex = 1 To 2
+                If EOF(1) = False Then
+                    'Ausgabe von Vokabeln
+                    Zeile = LineInput(1)
+                    Zeile = Microsoft.VisualBasic.Left(Zeile, Len(Zeile) - 1)
+                    Zeile = Microsoft.VisualBasic.Right(Zeile, Len(Zeile) - 1)
+                    ListBox1.Items.Add(Zeile)
+                End If
+            Next
+            FileClose(1)
+        End If
+Fertig:
+        ' The loop keeps going until Dir has returned every matching file.
+        If Name <> "" Then GoTo VErgleich
+        ' If no file for this learner was found, the learner starts with the name and the level
+        ' leicht.
+        If ListBox1.Items.Count = 0 Then
+            ListBox1.Items.Add(Me.Name)
+            ListBox1.Items.Add("leicht")
+            leicht = True
+            mittel = False
+            schwer = False
+        End If
+        ' Date and time are added after the name and level, so index 1 still holds the level.
+        ListBox1.Items.Add(DateString)
+        ListBox1.Items.Add(TimeString)
+        ListBox1.SelectedIndex = 1
+        ' A level other than leicht, mittel or schwer leaves the three flags unchanged.
+        Level = ListBox1.SelectedItem
+        If Level = "leicht" Then
+            leicht = True
+            mittel = False
+            schwer = False
+        End If
+        If Level = "mittel" Then
+            leicht = False
+            mittel = True
+            schwer = False
+        End If
+        If Level = "schwer" Then
+            leicht = False
+            mittel = False
+            schwer = True
+        End If
+        ' This empty entry separates the header lines from the entries that follow.
+        ListBox1.Items.Add("")
+        ' ItemIndex was used as the loop counter above and is reset before SucheInhalte runs.
+        ItemIndex = 1
+        SucheInhalte()
+    End Sub
+#End Region
+End Class

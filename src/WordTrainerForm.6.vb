@@ -4,10 +4,6 @@ Partial Public Class WordTrainerForm
     Inherits System.Windows.Forms.Form
 
 #Region " Deklarationen "
-    'für das Sound:
-    Declare Function sndPlaySound Lib "winmm.dll" _
-        Alias "sndPlaySoundA" (ByVal ipszSoundName As String, _
-                               ByVal uFlags As Long) As Long
 #End Region
 #Region "Auto Gen"
 #End Region

@@ -3,12 +3,6 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class WordTrainerForm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' The ANSI entry point, so the path is passed in the system code page and characters outside
-    ''' it are not kept.
-    ''' </summary>
-    Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal ipszSoundName As String, ByVal uFlags As Long) As Long
-
 #Region " Windows Form Designer generated code "
 
 #End Region

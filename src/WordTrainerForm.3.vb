@@ -361,7 +361,8 @@ Partial Public Class WordTrainerForm
         Richtigzahl = 0
         Attempt = 0
         ' Dir with a pattern returns the first matching file name, and each later Dir() call
-        ' returns the next one. An empty string means there are no more matches.
+        ' returns the next one. An empty string means there are no more matches, so an empty
+        ' first result ends the search at Fertig before Dir() is called.
         Name = Dir("C:\*.txt")
         ListBox1.Items.Clear()
         If Name = Me.Name & ".txt" Then
@@ -382,10 +383,11 @@ Partial Public Class WordTrainerForm
             ' This skips the second comparison but still continues the Dir loop at Fertig.
             GoTo Fertig
         End If
+        If Name = "" Then GoTo Fertig
 VErgleich:
         Name = Dir()
         If Name = Me.Name & ".txt" Then
-            FileOpen(1, Laufwerk & "VTTN\Org\" & Me.Name & ".txt", OpenMode.Input, Microsoft.VisualBasic.OpenAccess.Default)
+            FileOpen(1, "C:\" & Me.Name & ".txt", OpenMode.Input, Microsoft.VisualBasic.OpenAccess.Default)
             For ItemIndex = 1 To 2
                 If EOF(1) = False Then
                     'Ausgabe von Vokabeln

@@ -71,9 +71,9 @@ Partial Public Class WordTrainerForm
             ' Image.FromFile throws if the path is missing or is not an image. The file stays
             ' locked while the image is in use.
             picWort.Image = Image.FromFile(Bild1)
-            HitIndex = Len(Gegenstand)
-            txtWort.Focus()
         End If
+        HitIndex = Len(Gegenstand)
+        txtWort.Focus()
 
 
         ' The blocks for 2 to 30 all follow the same steps: log, wrap, switch the word, play the

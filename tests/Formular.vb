@@ -31,6 +31,27 @@ Module Formular
         Form.keypressed(Form.txtWort, New KeyPressEventArgs(ChrW(13)))
     End Sub
 
+    ''' <summary>
+    ''' Runs the step and closes the modal dialog that it opens, as Cancel does; tells whether one
+    ''' was open.
+    ''' </summary>
+    Public Function MitDialog(ByVal Form As WordTrainerForm, ByVal Schritt As Action) As Boolean
+        Dim Offen = False
+        Dim Uhr As New Timer With {.Interval = 300}
+        AddHandler Uhr.Tick, Sub()
+                                 Dim Dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot Form AndAlso f.Visible)
+                                 If Dialog IsNot Nothing Then
+                                     Offen = True
+                                     Uhr.Stop()
+                                     Dialog.Close()
+                                 End If
+                             End Sub
+        Uhr.Start()
+        Schritt()
+        Uhr.Dispose()
+        Return Offen
+    End Function
+
     ''' <summary>What the learner hears: the word being asked, or any other field of the form.</summary>
     Public Function Feld(ByVal Form As WordTrainerForm, ByVal Name As String) As Object
         Return GetType(WordTrainerForm).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)

@@ -48,6 +48,7 @@ Partial Public Class WordTrainerForm
         Me.MenuItem14 = New System.Windows.Forms.MenuItem
         Me.MenuItem10 = New System.Windows.Forms.MenuItem
         Me.MenuItem11 = New System.Windows.Forms.MenuItem
+        Me.mnuErgebnisÖffnen = New System.Windows.Forms.MenuItem
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
         Me.mnuHintergrund = New System.Windows.Forms.MenuItem
         Me.mnuSchrift = New System.Windows.Forms.MenuItem
@@ -265,7 +266,7 @@ Partial Public Class WordTrainerForm
         'MenuItem8
         '
         Me.MenuItem8.Index = 3
-        Me.MenuItem8.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem3, Me.MenuItem10, Me.MenuItem11})
+        Me.MenuItem8.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem3, Me.MenuItem10, Me.MenuItem11, Me.mnuErgebnisÖffnen})
         Me.MenuItem8.Text = "&Ergebnisse"
         '
         'MenuItem3
@@ -286,15 +287,18 @@ Partial Public Class WordTrainerForm
         '
         'MenuItem10
         '
-        Me.MenuItem10.Enabled = False
         Me.MenuItem10.Index = 1
         Me.MenuItem10.Text = "&Speichern"
         '
         'MenuItem11
         '
-        Me.MenuItem11.Enabled = False
         Me.MenuItem11.Index = 2
         Me.MenuItem11.Text = "&Drucken"
+        '
+        'mnuErgebnisÖffnen
+        '
+        Me.mnuErgebnisÖffnen.Index = 3
+        Me.mnuErgebnisÖffnen.Text = "Ö&ffnen"
         '
         'MenuItem2
         '
@@ -306,7 +310,6 @@ Partial Public Class WordTrainerForm
         '
         Me.mnuHintergrund.Index = 0
         Me.mnuHintergrund.Text = "&Hintergrund"
-        Me.mnuHintergrund.Visible = False
         '
         'mnuSchrift
         '
@@ -352,7 +355,6 @@ Partial Public Class WordTrainerForm
         '
         'MenuItem19
         '
-        Me.MenuItem19.Enabled = False
         Me.MenuItem19.Index = 7
         Me.MenuItem19.Text = "Neue Inhalte einfüge"
         '

@@ -564,19 +564,21 @@ Partial Public Class WordTrainerForm
 	
 	Sub mnuErgebnisSpeichern_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
             ListBox1.Items.Add("")
-            ' Opening for Input needs the learner's file to exist. Its old lines are appended
-            ' after the current entries, so the rewrite below keeps earlier results.
-            FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
-            While Not EOF(1)
-                Zeile = LineInput(1)
-                ' WriteLine wraps each string in quotes, so cutting the first and last character
-                ' restores the text. For example, "leicht 10:15:00" in quotes becomes leicht
-                ' 10:15:00. An empty line would give Left a length of -1, which throws.
-                Zeile = VB.Left(Zeile, Len(Zeile) - 1)
-                Zeile = VB.Right(Zeile, Len(Zeile) - 1)
-                ListBox1.Items.Add(Zeile)
-            End While
-            FileClose(1)
+            ' A first save finds no learner's file and has nothing to keep. Otherwise its old lines
+            ' are appended after the current entries, so the rewrite below keeps earlier results.
+            If IO.File.Exists(Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt") Then
+                FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
+                While Not EOF(1)
+                    Zeile = LineInput(1)
+                    ' WriteLine wraps each string in quotes, so cutting the first and last character
+                    ' restores the text. For example, "leicht 10:15:00" in quotes becomes leicht
+                    ' 10:15:00. An empty line would give Left a length of -1, which throws.
+                    Zeile = VB.Left(Zeile, Len(Zeile) - 1)
+                    Zeile = VB.Right(Zeile, Len(Zeile) - 1)
+                    ListBox1.Items.Add(Zeile)
+                End While
+                FileClose(1)
+            End If
             ' Output mode truncates the file, which is why the Input handle is closed first. Every
             ' file handler here uses file number 1, so only one can be open at a time.
             FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Output)
@@ -593,7 +595,7 @@ Partial Public Class WordTrainerForm
 	''' <summary>
 	''' This replaces the whole list with the learner's saved file.
 	''' </summary>
-	Public Sub mnuErgebnisÖffnen_Click(ByVal sender As Object, ByVal e As EventArgs)
+	Public Sub mnuErgebnisÖffnen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuErgebnisÖffnen.Click
             ListBox1.Items.Clear()
             FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
             While Not EOF(1)
@@ -641,7 +643,7 @@ Partial Public Class WordTrainerForm
             ' The dialog result is not checked. On Cancel, the dialog's current Color is applied
             ' again.
             ColorDialog1.ShowDialog()
-            Form.ActiveForm.BackColor = ColorDialog1.Color
+            Me.BackColor = ColorDialog1.Color
             cmdButton1.BackColor = ColorDialog1.Color
             txtWort.BackColor = ColorDialog1.Color
 	End Sub

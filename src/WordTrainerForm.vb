@@ -4,6 +4,7 @@ Partial Public Class WordTrainerForm
 #Region " Vom Windows Form Designer generierter Code. "
 
     Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuErgebnisÖffnen As System.Windows.Forms.MenuItem
     Friend WithEvents MainMenu As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem

@@ -14,10 +14,7 @@ Public Class ErgebnisTests
         Dim Pfad = Datei("Sina")
         Using Form = Angemeldet("Sina")
             Assert.True(Form.MenuItem10.Enabled)
-            Do
-                Eingabe(Form, Feld(Form, "Gegenstand"))
-                Form.cmdButton1.PerformClick()
-            Loop Until Form.cmdButton1.Text.EndsWith("richtig!")
+            Runde(Form)
             Form.MenuItem10.PerformClick()
             Dim Erste = File.ReadAllLines(Pfad)
             Assert.Equal(Form.ListBox1.Items.Cast(Of String)().Select(Function(z) """" & z & """"), Erste)

@@ -25,6 +25,18 @@ Module Formular
         Return Form
     End Function
 
+    ''' <summary>Answers each word right and clicks on, until the button shows the score; returns the answers.</summary>
+    Public Function Runde(ByVal Form As WordTrainerForm) As Integer
+        Dim Antworten = 0
+        Do
+            Assert.InRange(Antworten, 0, 10)
+            Eingabe(Form, Feld(Form, "Gegenstand"))
+            Antworten += 1
+            Form.cmdButton1.PerformClick()
+        Loop Until Form.cmdButton1.Text.EndsWith("richtig!")
+        Return Antworten
+    End Function
+
     ''' <summary>Types the text into the word box and presses Enter.</summary>
     Public Sub Eingabe(ByVal Form As WordTrainerForm, ByVal Text As String)
         Form.txtWort.Text = Text

@@ -57,13 +57,7 @@ Public Class SitzungTests
     <Fact>
     Public Sub Runde_EndetMitErgebnisUndDerNaechsteKlickBeginntEineNeue()
         Using Form = Angemeldet("Max")
-            Dim Antworten = 0
-            Do
-                Assert.InRange(Antworten, 0, 10)
-                Eingabe(Form, Feld(Form, "Gegenstand"))
-                Antworten += 1
-                Form.cmdButton1.PerformClick()
-            Loop Until Form.cmdButton1.Text.EndsWith("richtig!")
+            Dim Antworten = Runde(Form)
             Dim Ergebnis = Str(Antworten) & " von " & Str(Antworten) & " richtig!"
             Assert.Equal(Ergebnis, Form.cmdButton1.Text)
             Assert.Contains(Ergebnis, Form.ListBox1.Items.Cast(Of String)())

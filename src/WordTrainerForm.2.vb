@@ -237,7 +237,7 @@ Partial Public Class WordTrainerForm
                     If CategoryName21 = "" Then Continue For
                     PicturePool21 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName21 + ".jpg"
                 Case 21
-                    CategoryName22 = CategoryName22
+                    GroupLabel22 = CategoryName22
                     If CategoryName22 = "" Then Continue For
                     PicturePool22 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName22 + ".jpg"
                 Case 22

@@ -55,25 +55,26 @@ Partial Public Class WordTrainerForm
             End If
         End If
 
-        ' This runs for every index. Indices 0 and 1 end on item 1, and any index from 2 to 30
-        ' first loads item 1 and then replaces it in its own block below. An index above 30
-        ' matches no block and leaves item 1 showing.
-        Gegenstand = Gegenstand1
-        If SoundCheck = True Then
-            Dim SoundFile As String
-            SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-            ' Flag 1 is SND_ASYNC, so the call returns at once. A later call replaces a sound that
-            ' is still playing, which means item 1's sound is cut off when a higher index follows.
-            ' A missing file plays the system default sound rather than raising an error.
-            sndPlaySound(SoundFile, 1)
+        ' Indices 0 and 1 show item 1 here. Any index from 2 to 30 shows its own item in its block
+        ' below, after logging the word asked before it. An index above 30 matches no block.
+        If ItemIndex <= 1 Then
+            Gegenstand = Gegenstand1
+            If SoundCheck = True Then
+                Dim SoundFile As String
+                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
+                ' Flag 1 is SND_ASYNC, so the call returns at once. A later call replaces a sound
+                ' that is still playing. A missing file plays the system default sound rather
+                ' than raising an error.
+                sndPlaySound(SoundFile, 1)
+            End If
+            If IsWithoutPicture = False Then
+                ' Image.FromFile throws if the path is missing or is not an image. The file stays
+                ' locked while the image is in use.
+                picWort.Image = Image.FromFile(Bild1)
+            End If
+            HitIndex = Len(Gegenstand)
+            txtWort.Focus()
         End If
-        If IsWithoutPicture = False Then
-            ' Image.FromFile throws if the path is missing or is not an image. The file stays
-            ' locked while the image is in use.
-            picWort.Image = Image.FromFile(Bild1)
-        End If
-        HitIndex = Len(Gegenstand)
-        txtWort.Focus()
 
 
         ' The blocks for 2 to 30 all follow the same steps: log, wrap, switch the word, play the
@@ -94,7 +95,7 @@ Partial Public Class WordTrainerForm
             If SoundCheck = True Then
                 Dim SoundFile As String
                 SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                ' This is asynchronous as in item 1 and stops the sound started above.
+                ' This is asynchronous as in item 1 and stops a sound that is still playing.
                 sndPlaySound(SoundFile, 1)
             End If
             If IsWithoutPicture = False Then

@@ -172,7 +172,9 @@ Partial Public Class WordTrainerForm
 		If ItemIndex = AnzahlItems + 1 Then
 			Ergebnis()
 		End If
-		cmdButton1.AccessibleName = Gegenstand & " " & "nicht" & " " & txtWort.Text
+		' The button's text still names the typed word, or shows the score once Ergebnis has ended
+		' the round.
+		cmdButton1.AccessibleName = cmdButton1.Text
 		cmdButton1.Focus()
 	End Sub
 	
@@ -180,7 +182,7 @@ Partial Public Class WordTrainerForm
 		' ItemIndex doubles as the loop counter here, so it is set back to 1 below before the next
 		' item is shown. The clearing pass runs before the refill.
 		For ItemIndex = 1 To Weiter
-			Select Case Zähler
+			Select Case ItemIndex
 				Case 1
 					Gegenstand1 = ""
 					Bild1 = ""
@@ -274,7 +276,7 @@ Partial Public Class WordTrainerForm
 			End Select
 		Next ItemIndex
 		For ItemIndex = 1 To Weiter
-			Select Case Zähler
+			Select Case ItemIndex
 				Case 1
 					Gegenstand1 = Weiter1
 					Bild1 = WordPool1
@@ -566,7 +568,8 @@ Partial Public Class WordTrainerForm
             ListBox1.Items.Add("")
             ' A first save finds no learner's file and has nothing to keep. Otherwise its old lines
             ' are appended after the current entries, so the rewrite below keeps earlier results.
-            If IO.File.Exists(Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt") Then
+            ' After a save or Öffnen the list holds them already, and they are not read again.
+            If Not CheckSchreibErgebnis AndAlso IO.File.Exists(Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt") Then
                 FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
                 While Not EOF(1)
                     Zeile = LineInput(1)
@@ -582,20 +585,24 @@ Partial Public Class WordTrainerForm
             ' Output mode truncates the file, which is why the Input handle is closed first. Every
             ' file handler here uses file number 1, so only one can be open at a time.
             FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Output)
-            ' ItemIndex is reused as a loop counter and ends at the item count. Reading through
-            ' SelectedIndex leaves the last entry selected.
-            For ItemIndex = 0 To ListBox1.Items.Count - 1
-                ListBox1.SelectedIndex = ItemIndex
+            ' LineIndex counts the lines, so the word being asked (ItemIndex) stays. Reading
+            ' through SelectedIndex leaves the last entry selected.
+            For LineIndex = 0 To ListBox1.Items.Count - 1
+                ListBox1.SelectedIndex = LineIndex
                 Zeile = ListBox1.SelectedItem
                 WriteLine(1, Zeile)
-            Next ItemIndex
+            Next LineIndex
             FileClose(1)
+            CheckSchreibErgebnis = True
 	End Sub
 	
 	''' <summary>
-	''' This replaces the whole list with the learner's saved file.
+	''' This replaces the whole list with the learner's saved file, so a later save does not
+	''' read it again.
 	''' </summary>
 	Public Sub mnuErgebnisÖffnen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuErgebnisÖffnen.Click
+            ' A learner who has never saved has no file, and the list stays as it is.
+            If Not IO.File.Exists(Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt") Then Exit Sub
             ListBox1.Items.Clear()
             FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
             While Not EOF(1)
@@ -605,6 +612,7 @@ Partial Public Class WordTrainerForm
                 ListBox1.Items.Add(Zeile)
             End While
             FileClose(1)
+            CheckSchreibErgebnis = True
 	End Sub
 	
 	Sub mnuErgebnisEinblenden_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
@@ -621,12 +629,15 @@ Partial Public Class WordTrainerForm
 	
 	Sub mnuDruckErgebnis_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
             ListBox1.Items.Add(txtErgebnis.Text)
+            ' Until the list holds the learner's saved results, Speichern adds them first, so the
+            ' rewrite below keeps them.
+            If Not CheckSchreibErgebnis Then mnuErgebnisSpeichern_Click(sender, e)
             FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Output)
-            For ItemIndex = 0 To ListBox1.Items.Count - 1
-                ListBox1.SelectedIndex = ItemIndex
+            For LineIndex = 0 To ListBox1.Items.Count - 1
+                ListBox1.SelectedIndex = LineIndex
                 Zeile = ListBox1.SelectedItem
                 WriteLine(1, Zeile)
-            Next ItemIndex
+            Next LineIndex
             FileClose(1)
             PrintDocument1.Print()
 	End Sub
@@ -667,18 +678,20 @@ Partial Public Class WordTrainerForm
             ' This prints the saved file, not the list, which is why mnuDruckErgebnis_Click writes
             ' the list out before calling Print.
             FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
-            ItemIndex = 1
+            LineIndex = 1
+            Dim Schrift As New Font("Arial", 12, System.Drawing.FontStyle.Regular)
             While Not EOF(1)
                 Zeile = LineInput(1)
                 Zeile = VB.Left(Zeile, Len(Zeile) - 1)
                 Zeile = VB.Right(Zeile, Len(Zeile) - 1)
                 ' Lines are drawn 20 units apart starting at y = 70 (then 90, 110, …).
                 ' HasMorePages is never set, so everything goes on one page.
-                e.Graphics.DrawString(Zeile, New Font("Arial", 12, System.Drawing.FontStyle.Regular), Brushes.Black, 100, ItemIndex * 20 + 50)
+                e.Graphics.DrawString(Zeile, Schrift, Brushes.Black, 100, LineIndex * 20 + 50)
 
-                ItemIndex = ItemIndex + 1
+                LineIndex = LineIndex + 1
             End While
             FileClose(1)
+            Schrift.Dispose()
 	End Sub
 	
 	Sub keypressed(ByVal o As Object, ByVal e As KeyPressEventArgs)

@@ -27,6 +27,12 @@ Partial Public Class WordTrainerForm
             ' lines give 4.
             LineTotal = 1
             CurrentSelection = "fruit"
+            ' A second export in the same session starts again from an empty list and empty
+            ' category fields.
+            ListBox2.Items.Clear()
+            Weiter1 = "" : Weiter2 = "" : Weiter3 = "" : Weiter4 = "" : Weiter5 = "" : Weiter6 = "" : Weiter7 = ""
+            Weiter8 = "" : Weiter9 = "" : Weiter10 = "" : Weiter11 = "" : Weiter12 = "" : Weiter13 = "" : Weiter14 = ""
+            Weiter15 = "" : Weiter16 = "" : Weiter17 = "" : Weiter18 = "" : Weiter19 = "" : Weiter20 = ""
             ' File number 1 is used here and again for the output file, so this file must be
             ' closed before the output is opened.
             FileOpen(1, "A:\Kat.txt", OpenMode.Input)
@@ -185,9 +191,8 @@ Partial Public Class WordTrainerForm
                     ' them.
                     Datei = Dir("E:\EN\B\" + CurrentSelection + "\" + "*.jpg")
                     ' Cutting 4 characters removes ".jpg". For example, "apple.jpg" (9 characters)
-                    ' becomes "apple". Left needs a non-negative length, so this step relies on
-                    ' the folder holding at least one .jpg.
-                    GroupLabel1 = Strings.Left(Datei, Len(Datei) - 4)
+                    ' becomes "apple". A folder with no .jpg gives an empty name and an empty G1.
+                    If Datei <> "" Then GroupLabel1 = Strings.Left(Datei, Len(Datei) - 4) Else GroupLabel1 = ""
                     MsgBox(Datei)
 
                     ' Items.Add returns the new item's index, and the block runs only when that
@@ -400,7 +405,7 @@ Partial Public Class WordTrainerForm
                                     If Datei <> "" Then
                                         GroupLabel29 = Strings.Left(Datei, Len(Datei) - 4)
                                         If GroupLabel29 <> "" Then
-                                            ListBox2.Items.Add("G39 = " & GroupLabel29)
+                                            ListBox2.Items.Add("G29 = " & GroupLabel29)
                                         End If
                                     End If
                                 Case 29

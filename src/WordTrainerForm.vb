@@ -442,7 +442,7 @@ Partial Public Class WordTrainerForm
     ''' The Ansi alias passes the file path to sndPlaySoundA as an ANSI string. The call returns
     ''' before the sound has finished.
     ''' </summary>
-    Public Declare Ansi Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal ipszSoundName As String, ByVal uFlags As Long) As Long
+    Public Declare Ansi Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal ipszSoundName As String, ByVal uFlags As Integer) As Integer
 
     ''' <summary>
     ''' Windows Forms and the common dialogs on this form need a single-threaded apartment.
@@ -805,7 +805,7 @@ Partial Public Class WordTrainerForm
             ItemIndex = ItemIndex + 1
         Loop
         FileClose(1)
-        Kategorienmenge = ListBox1.Items.Count
+        Kategorienmenge = ItemIndex
 
         ' This is called after FileClose, so file number 1 is free again while the name is being
         ' entered.

@@ -3,9 +3,9 @@
    so that the word being asked can be read there, and returns nonzero as a played sound does. */
 #include <stdio.h>
 
-long sndPlaySoundA(const char *name, long flags)
+int sndPlaySoundA(const char *name, unsigned int flags)
 {
-    fprintf(stderr, "sndPlaySound: %s (flags %ld)\n", name ? name : "(null)", flags);
+    fprintf(stderr, "sndPlaySound: %s (flags %u)\n", name ? name : "(null)", flags);
     fflush(stderr);
     return 1;
 }

@@ -12,27 +12,44 @@ Public Class ErgebnisTests
     <Fact>
     Public Sub Speichern_SchreibtDieListeUndBehaeltBeimZweitenMalDieErste()
         Dim Pfad = Datei("Sina")
+        File.WriteAllLines(Pfad, {"""alt"""})
         Using Form = Angemeldet("Sina")
             Assert.True(Form.MenuItem10.Enabled)
+            ' Saved during the round, the word being asked is still the one checked.
+            Form.MenuItem10.PerformClick()
+            Dim Wort = Feld(Form, "Gegenstand")
+            Eingabe(Form, Wort)
+            Assert.Equal(Wort & " ist richtig.", Form.cmdButton1.Text)
+            Form.cmdButton1.PerformClick()
             Runde(Form)
             Form.MenuItem10.PerformClick()
             Dim Erste = File.ReadAllLines(Pfad)
             Assert.Equal(Form.ListBox1.Items.Cast(Of String)().Select(Function(z) """" & z & """"), Erste)
             Assert.Contains("""" & Form.cmdButton1.Text & """", Erste)
+            Assert.Single(Erste, """alt""")
             Form.MenuItem10.PerformClick()
-            Dim Zweite = File.ReadAllLines(Pfad)
-            Assert.True(Zweite.Length > Erste.Length)
-            Assert.Equal(Erste, Zweite.Skip(Zweite.Length - Erste.Length))
+            Assert.Equal(Erste.Concat({""""""}), File.ReadAllLines(Pfad))
         End Using
     End Sub
 
     <Fact>
     Public Sub Oeffnen_FuelltDieListeMitDerGespeichertenDatei()
-        File.WriteAllLines(Datei("Olaf"), {"""Olaf""", """schwer""", """""", """ 3 von  4 richtig!"""})
+        Dim Pfad = Datei("Olaf")
+        File.WriteAllLines(Pfad, {"""Olaf""", """schwer""", """""", """ 3 von  4 richtig!"""})
         Using Form = Angemeldet("Olaf")
             Form.mnuErgebnisÖffnen.PerformClick()
             Assert.Equal({"Olaf", "schwer", "", " 3 von  4 richtig!"}, Form.ListBox1.Items.Cast(Of String)())
             Assert.Equal("Ö&ffnen", Form.MenuItem8.MenuItems(3).Text)
+            ' Saved after Öffnen, the file is not read into the list a second time.
+            Form.MenuItem10.PerformClick()
+            Assert.Equal({"""Olaf""", """schwer""", """""", """ 3 von  4 richtig!""", """"""}, File.ReadAllLines(Pfad))
+        End Using
+        ' A learner who has never saved keeps the list.
+        Datei("Nele")
+        Using Form = Angemeldet("Nele")
+            Dim Liste = Form.ListBox1.Items.Cast(Of String)().ToList()
+            Form.mnuErgebnisÖffnen.PerformClick()
+            Assert.Equal(Liste, Form.ListBox1.Items.Cast(Of String)())
         End Using
     End Sub
 
@@ -41,10 +58,16 @@ Public Class ErgebnisTests
         Dim Ablage = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim Vorher = If(Directory.Exists(Ablage), Directory.GetFiles(Ablage, "*.pdf"), {})
         Dim Pfad = Datei("Dora")
+        File.WriteAllLines(Pfad, {"""alt"""})
         Using Form = Angemeldet("Dora")
             Assert.True(Form.MenuItem11.Enabled)
             Form.MenuItem11.PerformClick()
             Assert.Equal(Form.ListBox1.Items.Cast(Of String)().Select(Function(z) """" & z & """"), File.ReadAllLines(Pfad))
+            Assert.Contains("""alt""", File.ReadAllLines(Pfad))
+            ' Printed during the round, the word being asked is still the one checked.
+            Dim Wort = Feld(Form, "Gegenstand")
+            Eingabe(Form, Wort)
+            Assert.Equal(Wort & " ist richtig.", Form.cmdButton1.Text)
         End Using
         Dim Neu As String = Nothing
         For Versuch = 1 To 60

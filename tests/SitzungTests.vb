@@ -51,6 +51,10 @@ Public Class SitzungTests
             Wort = Feld(Form, "Gegenstand")
             Eingabe(Form, "Quatsch")
             Assert.Equal(Wort & " nicht Quatsch", Form.cmdButton1.Text)
+            Assert.Equal(Wort & " nicht Quatsch", Form.cmdButton1.AccessibleName)
+            ' The next word's running line logs the word asked before it.
+            Form.cmdButton1.PerformClick()
+            Assert.Equal("Quatsch " & Wort & " " & Wort & ", ", Form.txtErgebnis.Text)
         End Using
     End Sub
 

@@ -192,13 +192,13 @@ Partial Public Class WordTrainerForm
                     Datei = Dir("E:\EN\B\" + CurrentSelection + "\" + "*.jpg")
                     ' Cutting 4 characters removes ".jpg". For example, "apple.jpg" (9 characters)
                     ' becomes "apple". A folder with no .jpg gives an empty name and an empty G1.
-                    If Datei <> "" Then GroupLabel1 = Strings.Left(Datei, Len(Datei) - 4) Else GroupLabel1 = ""
+                    If Datei <> "" Then Vorrat1 = Strings.Left(Datei, Len(Datei) - 4) Else Vorrat1 = ""
                     MsgBox(Datei)
 
                     ' Items.Add returns the new item's index, and the block runs only when that
                     ' index is non-zero. An "If Auswahl" line is always added earlier in the list,
                     ' so the index is at least 1 here.
-                    If ListBox2.Items.Add("G1 = " & GroupLabel1) Then
+                    If ListBox2.Items.Add("G1 = " & Vorrat1) Then
                         ' The loop ends after the first Dir() call that returns "". That empty
                         ' result still passes through the Select and the counter increment once.
                         Do While Datei <> ""
@@ -212,207 +212,207 @@ Partial Public Class WordTrainerForm
                                 Case 1
                                     If Datei <> "" Then
                                         MsgBox(Datei)
-                                        CategoryName2 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If CategoryName2 <> "" Then
-                                            ListBox2.Items.Add("G2 = " & CategoryName2)
+                                        Inhalt2 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Inhalt2 <> "" Then
+                                            ListBox2.Items.Add("G2 = " & Inhalt2)
                                         End If
                                     End If
                                 Case 2
                                     If Datei <> "" Then
-                                        GroupLabel3 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel3 <> "" Then
-                                            ListBox2.Items.Add("G3 = " & GroupLabel3)
+                                        Vorrat3 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat3 <> "" Then
+                                            ListBox2.Items.Add("G3 = " & Vorrat3)
                                         End If
                                     End If
                                 Case 3
                                     If Datei <> "" Then
-                                        GroupLabel4 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel4 <> "" Then
-                                            ListBox2.Items.Add("G4 = " & GroupLabel4)
+                                        Vorrat4 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat4 <> "" Then
+                                            ListBox2.Items.Add("G4 = " & Vorrat4)
                                         End If
                                     End If
                                 Case 4
                                     If Datei <> "" Then
-                                        GroupLabel5 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel5 <> "" Then
-                                            ListBox2.Items.Add("G5 = " & GroupLabel5)
+                                        Vorrat5 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat5 <> "" Then
+                                            ListBox2.Items.Add("G5 = " & Vorrat5)
                                         End If
                                     End If
                                 Case 5
                                     If Datei <> "" Then
-                                        GroupLabel6 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel6 <> "" Then
-                                            ListBox2.Items.Add("G6 = " & GroupLabel6)
+                                        Vorrat6 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat6 <> "" Then
+                                            ListBox2.Items.Add("G6 = " & Vorrat6)
                                         End If
                                     End If
                                 Case 6
                                     If Datei <> "" Then
-                                        GroupLabel7 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel7 <> "" Then
-                                            ListBox2.Items.Add("G7 = " & GroupLabel7)
+                                        Vorrat7 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat7 <> "" Then
+                                            ListBox2.Items.Add("G7 = " & Vorrat7)
                                         End If
                                     End If
                                 Case 7
                                     If Datei <> "" Then
-                                        GroupLabel8 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel8 <> "" Then
-                                            ListBox2.Items.Add("G8 = " & GroupLabel8)
+                                        Vorrat8 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat8 <> "" Then
+                                            ListBox2.Items.Add("G8 = " & Vorrat8)
                                         End If
                                     End If
                                 Case 8
                                     If Datei <> "" Then
-                                        GroupLabel9 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel9 <> "" Then
-                                            ListBox2.Items.Add("G9 = " & GroupLabel9)
+                                        Vorrat9 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat9 <> "" Then
+                                            ListBox2.Items.Add("G9 = " & Vorrat9)
                                         End If
                                     End If
                                 Case 9
                                     If Datei <> "" Then
-                                        GroupLabel10 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel10 <> "" Then
-                                            ListBox2.Items.Add("G10 = " & GroupLabel10)
+                                        Vorrat10 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat10 <> "" Then
+                                            ListBox2.Items.Add("G10 = " & Vorrat10)
                                         End If
                                     End If
                                 Case 10
                                     If Datei <> "" Then
-                                        GroupLabel11 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel11 <> "" Then
-                                            ListBox2.Items.Add("G11 = " & GroupLabel11)
+                                        Vorrat11 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat11 <> "" Then
+                                            ListBox2.Items.Add("G11 = " & Vorrat11)
                                         End If
                                     End If
 
                                 Case 11
                                     If Datei <> "" Then
-                                        CategoryName12 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If CategoryName12 <> "" Then
-                                            ListBox2.Items.Add("G12 = " & CategoryName12)
+                                        Inhalt12 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Inhalt12 <> "" Then
+                                            ListBox2.Items.Add("G12 = " & Inhalt12)
                                         End If
                                     End If
                                 Case 12
                                     If Datei <> "" Then
-                                        GroupLabel13 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel13 <> "" Then
-                                            ListBox2.Items.Add("G13 = " & GroupLabel13)
+                                        Vorrat13 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat13 <> "" Then
+                                            ListBox2.Items.Add("G13 = " & Vorrat13)
                                         End If
                                     End If
                                 Case 13
                                     If Datei <> "" Then
-                                        GroupLabel14 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel14 <> "" Then
-                                            ListBox2.Items.Add("G14 = " & GroupLabel14)
+                                        Vorrat14 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat14 <> "" Then
+                                            ListBox2.Items.Add("G14 = " & Vorrat14)
                                         End If
                                     End If
                                 Case 14
                                     If Datei <> "" Then
-                                        GroupLabel15 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel15 <> "" Then
-                                            ListBox2.Items.Add("G15 = " & GroupLabel15)
+                                        Vorrat15 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat15 <> "" Then
+                                            ListBox2.Items.Add("G15 = " & Vorrat15)
                                         End If
                                     End If
                                 Case 15
                                     If Datei <> "" Then
-                                        GroupLabel16 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel16 <> "" Then
-                                            ListBox2.Items.Add("G16 = " & GroupLabel16)
+                                        Vorrat16 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat16 <> "" Then
+                                            ListBox2.Items.Add("G16 = " & Vorrat16)
                                         End If
                                     End If
                                 Case 16
                                     If Datei <> "" Then
-                                        GroupLabel17 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel17 <> "" Then
-                                            ListBox2.Items.Add("G17 = " & GroupLabel17)
+                                        Vorrat17 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat17 <> "" Then
+                                            ListBox2.Items.Add("G17 = " & Vorrat17)
                                         End If
                                     End If
                                 Case 17
                                     If Datei <> "" Then
-                                        GroupLabel18 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel18 <> "" Then
-                                            ListBox2.Items.Add("G18 = " & GroupLabel18)
+                                        Vorrat18 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat18 <> "" Then
+                                            ListBox2.Items.Add("G18 = " & Vorrat18)
                                         End If
                                     End If
                                 Case 18
                                     If Datei <> "" Then
-                                        GroupLabel19 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel19 <> "" Then
-                                            ListBox2.Items.Add("G19 = " & GroupLabel19)
+                                        Vorrat19 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat19 <> "" Then
+                                            ListBox2.Items.Add("G19 = " & Vorrat19)
                                         End If
                                     End If
                                 Case 19
                                     If Datei <> "" Then
-                                        GroupLabel20 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel20 <> "" Then
-                                            ListBox2.Items.Add("G20 = " & GroupLabel20)
+                                        Vorrat20 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat20 <> "" Then
+                                            ListBox2.Items.Add("G20 = " & Vorrat20)
                                         End If
                                     End If
                                 Case 20
                                     If Datei <> "" Then
-                                        GroupLabel21 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel21 <> "" Then
-                                            ListBox2.Items.Add("G21 = " & GroupLabel21)
+                                        Vorrat21 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat21 <> "" Then
+                                            ListBox2.Items.Add("G21 = " & Vorrat21)
                                         End If
                                     End If
                                 Case 21
                                     If Datei <> "" Then
-                                        CategoryName22 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If CategoryName22 <> "" Then
-                                            ListBox2.Items.Add("G22 = " & CategoryName22)
+                                        Inhalt22 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Inhalt22 <> "" Then
+                                            ListBox2.Items.Add("G22 = " & Inhalt22)
                                         End If
                                     End If
                                 Case 22
                                     If Datei <> "" Then
-                                        GroupLabel23 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel23 <> "" Then
-                                            ListBox2.Items.Add("G23 = " & GroupLabel23)
+                                        Vorrat23 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat23 <> "" Then
+                                            ListBox2.Items.Add("G23 = " & Vorrat23)
                                         End If
 
                                     End If
                                 Case 23
                                     If Datei <> "" Then
-                                        GroupLabel24 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel24 <> "" Then
-                                            ListBox2.Items.Add("G24 = " & GroupLabel24)
+                                        Vorrat24 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat24 <> "" Then
+                                            ListBox2.Items.Add("G24 = " & Vorrat24)
                                         End If
                                     End If
                                 Case 24
                                     If Datei <> "" Then
-                                        GroupLabel25 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel25 <> "" Then
-                                            ListBox2.Items.Add("G25 = " & GroupLabel25)
+                                        Vorrat25 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat25 <> "" Then
+                                            ListBox2.Items.Add("G25 = " & Vorrat25)
                                         End If
                                     End If
                                 Case 25
                                     If Datei <> "" Then
-                                        GroupLabel26 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel26 <> "" Then
-                                            ListBox2.Items.Add("G26 = " & GroupLabel26)
+                                        Vorrat26 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat26 <> "" Then
+                                            ListBox2.Items.Add("G26 = " & Vorrat26)
                                         End If
                                     End If
                                 Case 26
                                     If Datei <> "" Then
-                                        GroupLabel27 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel27 <> "" Then
-                                            ListBox2.Items.Add("G27 = " & GroupLabel27)
+                                        Vorrat27 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat27 <> "" Then
+                                            ListBox2.Items.Add("G27 = " & Vorrat27)
                                         End If
                                     End If
                                 Case 27
                                     If Datei <> "" Then
-                                        GroupLabel28 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel28 <> "" Then
-                                            ListBox2.Items.Add("G28 = " & GroupLabel28)
+                                        Vorrat28 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat28 <> "" Then
+                                            ListBox2.Items.Add("G28 = " & Vorrat28)
                                         End If
                                     End If
                                 Case 28
                                     If Datei <> "" Then
-                                        GroupLabel29 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel29 <> "" Then
-                                            ListBox2.Items.Add("G29 = " & GroupLabel29)
+                                        Vorrat29 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat29 <> "" Then
+                                            ListBox2.Items.Add("G29 = " & Vorrat29)
                                         End If
                                     End If
                                 Case 29
                                     If Datei <> "" Then
-                                        GroupLabel30 = Strings.Left(Datei, Len(Datei) - 4)
-                                        If GroupLabel30 <> "" Then
-                                            ListBox2.Items.Add("G30 = " & GroupLabel30)
+                                        Vorrat30 = Strings.Left(Datei, Len(Datei) - 4)
+                                        If Vorrat30 <> "" Then
+                                            ListBox2.Items.Add("G30 = " & Vorrat30)
                                         End If
                                     End If
                             End Select

@@ -15,263 +15,263 @@ Partial Public Class WordTrainerForm
         If CurrentSelection = "Obst" Then
             ' Each word becomes a file name as written, so umlauts and ß must match the picture
             ' files on disk.
-            CategoryName1 = "Ananas"
-            CategoryName2 = "Apfel"
-            CategoryName3 = "Apfelsine"
-            CategoryName4 = "Aprikose"
-            CategoryName5 = "Banane"
-            CategoryName6 = "Birne"
-            CategoryName7 = "Kirsche"
-            CategoryName8 = "Kiwi"
-            CategoryName9 = "Weintrauben"
-            CategoryName10 = "Zitrone"
+            Inhalt1 = "Ananas"
+            Inhalt2 = "Apfel"
+            Inhalt3 = "Apfelsine"
+            Inhalt4 = "Aprikose"
+            Inhalt5 = "Banane"
+            Inhalt6 = "Birne"
+            Inhalt7 = "Kirsche"
+            Inhalt8 = "Kiwi"
+            Inhalt9 = "Weintrauben"
+            Inhalt10 = "Zitrone"
             ' AnzahlItems must equal the number of slots filled above. A higher value builds paths
             ' from leftover or empty slots, and a lower one drops words from the round.
             AnzahlItems = 10
         End If
         If CurrentSelection = "Farben" Then
-            CategoryName1 = "blau"
-            CategoryName2 = "braun"
-            CategoryName3 = "gelb"
-            CategoryName4 = "grün"
-            CategoryName5 = "lila"
-            CategoryName6 = "orange"
-            CategoryName7 = "rosa"
-            CategoryName8 = "rot"
-            CategoryName9 = "schwarz"
-            CategoryName10 = "weiß"
+            Inhalt1 = "blau"
+            Inhalt2 = "braun"
+            Inhalt3 = "gelb"
+            Inhalt4 = "grün"
+            Inhalt5 = "lila"
+            Inhalt6 = "orange"
+            Inhalt7 = "rosa"
+            Inhalt8 = "rot"
+            Inhalt9 = "schwarz"
+            Inhalt10 = "weiß"
             AnzahlItems = 10
         End If
         ' This is the longest list at 21 words. The slots go up to 30, so a topic can grow to 30
         ' words before the Select below stops matching indexes.
         If CurrentSelection = "Tiere" Then
-            CategoryName1 = "Adler"
-            CategoryName2 = "Affe"
-            CategoryName3 = "Bär"
-            CategoryName4 = "Büffel"
-            CategoryName5 = "Elefant"
-            CategoryName6 = "Ente"
-            CategoryName7 = "Fisch"
-            CategoryName8 = "Gans"
-            CategoryName9 = "Giraffe"
-            CategoryName10 = "Kuh"
-            CategoryName11 = "Lama"
-            CategoryName12 = "Affe"
-            CategoryName13 = "Murmeltier"
-            CategoryName14 = "Nashorn"
-            CategoryName15 = "Pferd"
-            CategoryName16 = "Schaf"
-            CategoryName17 = "Schmetterling"
-            CategoryName18 = "Schwein"
-            CategoryName19 = "Seestern"
-            CategoryName20 = "Spinne"
-            CategoryName21 = "Tiger"
+            Inhalt1 = "Adler"
+            Inhalt2 = "Affe"
+            Inhalt3 = "Bär"
+            Inhalt4 = "Büffel"
+            Inhalt5 = "Elefant"
+            Inhalt6 = "Ente"
+            Inhalt7 = "Fisch"
+            Inhalt8 = "Gans"
+            Inhalt9 = "Giraffe"
+            Inhalt10 = "Kuh"
+            Inhalt11 = "Lama"
+            Inhalt12 = "Affe"
+            Inhalt13 = "Murmeltier"
+            Inhalt14 = "Nashorn"
+            Inhalt15 = "Pferd"
+            Inhalt16 = "Schaf"
+            Inhalt17 = "Schmetterling"
+            Inhalt18 = "Schwein"
+            Inhalt19 = "Seestern"
+            Inhalt20 = "Spinne"
+            Inhalt21 = "Tiger"
             AnzahlItems = 21
         End If
         If CurrentSelection = "Computer" Then
-            CategoryName1 = "CD"
-            CategoryName2 = "Diskette"
-            CategoryName3 = "Monitor"
-            CategoryName4 = "Tastatur"
+            Inhalt1 = "CD"
+            Inhalt2 = "Diskette"
+            Inhalt3 = "Monitor"
+            Inhalt4 = "Tastatur"
             AnzahlItems = 4
         End If
         If CurrentSelection = "Haushalt" Then
-            CategoryName1 = "Bad"
-            CategoryName2 = "Bügeleisen"
-            CategoryName3 = "Eimer"
-            CategoryName4 = "Gießkanne"
-            CategoryName5 = "Glühlampe"
-            CategoryName6 = "Küchenmaschine"
-            CategoryName7 = "Schlafzimmer"
-            CategoryName8 = "Toaster"
-            CategoryName9 = "Uhr"
-            CategoryName10 = "Werkzeug"
-            CategoryName11 = "Wohnzimmer"
+            Inhalt1 = "Bad"
+            Inhalt2 = "Bügeleisen"
+            Inhalt3 = "Eimer"
+            Inhalt4 = "Gießkanne"
+            Inhalt5 = "Glühlampe"
+            Inhalt6 = "Küchenmaschine"
+            Inhalt7 = "Schlafzimmer"
+            Inhalt8 = "Toaster"
+            Inhalt9 = "Uhr"
+            Inhalt10 = "Werkzeug"
+            Inhalt11 = "Wohnzimmer"
             AnzahlItems = 11
         End If
         If CurrentSelection = "Gemüse" Then
-            CategoryName1 = "Erbsen"
-            CategoryName2 = "Gurken"
-            CategoryName3 = "Kohl"
-            CategoryName4 = "Kürbis"
-            CategoryName5 = "Pilze"
-            CategoryName6 = "Tomaten"
-            CategoryName7 = "Zucchini"
-            CategoryName8 = "Zwiebeln"
+            Inhalt1 = "Erbsen"
+            Inhalt2 = "Gurken"
+            Inhalt3 = "Kohl"
+            Inhalt4 = "Kürbis"
+            Inhalt5 = "Pilze"
+            Inhalt6 = "Tomaten"
+            Inhalt7 = "Zucchini"
+            Inhalt8 = "Zwiebeln"
             AnzahlItems = 8
         End If
         If CurrentSelection = "Blumen" Then
-            CategoryName1 = "Gerbera"
-            CategoryName2 = "Gänseblümchen"
-            CategoryName3 = "Lilien"
-            CategoryName4 = "Magnolie"
-            CategoryName5 = "Margeriten"
-            CategoryName6 = "Rose"
-            CategoryName7 = "Seerose"
-            CategoryName8 = "Sonnenblumen"
+            Inhalt1 = "Gerbera"
+            Inhalt2 = "Gänseblümchen"
+            Inhalt3 = "Lilien"
+            Inhalt4 = "Magnolie"
+            Inhalt5 = "Margeriten"
+            Inhalt6 = "Rose"
+            Inhalt7 = "Seerose"
+            Inhalt8 = "Sonnenblumen"
             AnzahlItems = 8
         End If
         If CurrentSelection = "Speisen + Getränke" Then
-            CategoryName1 = "Bier"
-            CategoryName2 = "Brot"
-            CategoryName3 = "Cola"
-            CategoryName4 = "Ei"
-            CategoryName5 = "Eis"
-            CategoryName6 = "Ingwer"
-            CategoryName7 = "Milch"
-            CategoryName8 = "Orangensaft"
-            CategoryName9 = "Spiegelei"
-            CategoryName10 = "Tee"
-            CategoryName11 = "Wein"
-            CategoryName12 = "Wurst"
-            CategoryName13 = "Zwiebeln"
+            Inhalt1 = "Bier"
+            Inhalt2 = "Brot"
+            Inhalt3 = "Cola"
+            Inhalt4 = "Ei"
+            Inhalt5 = "Eis"
+            Inhalt6 = "Ingwer"
+            Inhalt7 = "Milch"
+            Inhalt8 = "Orangensaft"
+            Inhalt9 = "Spiegelei"
+            Inhalt10 = "Tee"
+            Inhalt11 = "Wein"
+            Inhalt12 = "Wurst"
+            Inhalt13 = "Zwiebeln"
             AnzahlItems = 13
         End If
         If CurrentSelection = "Zahlen" Then
-            CategoryName1 = "eins"
-            CategoryName2 = "zwei"
-            CategoryName3 = "drei"
-            CategoryName4 = "vier"
-            CategoryName5 = "fünf"
-            CategoryName6 = "sechs"
-            CategoryName7 = "sieben"
-            CategoryName8 = "acht"
-            CategoryName9 = "neun"
+            Inhalt1 = "eins"
+            Inhalt2 = "zwei"
+            Inhalt3 = "drei"
+            Inhalt4 = "vier"
+            Inhalt5 = "fünf"
+            Inhalt6 = "sechs"
+            Inhalt7 = "sieben"
+            Inhalt8 = "acht"
+            Inhalt9 = "neun"
             AnzahlItems = 9
         End If
 
         ' The loop index is zero-based and the slots are one-based: Case n reads slot n + 1. For
-        ' "Computer" (4 words), indexes 0 to 3 fill PicturePool1 to PicturePool4. Because
+        ' "Computer" (4 words), indexes 0 to 3 fill InhaltBild1 to InhaltBild4. Because
         ' ItemIndex is a field, it holds AnzahlItems once the loop ends, for example 4.
         For ItemIndex = 0 To AnzahlItems - 1
             Select Case ItemIndex
                 Case 0
                     ' The label is copied before the empty check, so a blank word still overwrites
                     ' the label from an earlier topic.
-                    GroupLabel1 = CategoryName1
-                    ' An empty word gets no path, and its PicturePool slot keeps whatever value it
+                    Vorrat1 = Inhalt1
+                    ' An empty word gets no path, and its InhaltBild slot keeps whatever value it
                     ' held before.
-                    If CategoryName1 = "" Then Continue For
+                    If Inhalt1 = "" Then Continue For
                     ' Laufwerk is concatenated with no separator, so it must end in a backslash.
                     ' With topic "Obst" and word "Apfel", the path becomes Laufwerk +
                     ' "VTTN\B\Obst\Apfel.jpg".
-                    PicturePool1 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName1 + ".jpg"
+                    InhaltBild1 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt1 + ".jpg"
                 Case 1
-                    GroupLabel2 = CategoryName2
-                    If CategoryName2 = "" Then Continue For
-                    PicturePool2 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName2 + ".jpg"
+                    Vorrat2 = Inhalt2
+                    If Inhalt2 = "" Then Continue For
+                    InhaltBild2 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt2 + ".jpg"
                 Case 2
-                    GroupLabel3 = CategoryName3
-                    If CategoryName3 = "" Then Continue For
-                    PicturePool3 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName3 + ".jpg"
+                    Vorrat3 = Inhalt3
+                    If Inhalt3 = "" Then Continue For
+                    InhaltBild3 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt3 + ".jpg"
                 Case 3
-                    GroupLabel4 = CategoryName4
-                    If CategoryName4 = "" Then Continue For
-                    PicturePool4 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName4 + ".jpg"
+                    Vorrat4 = Inhalt4
+                    If Inhalt4 = "" Then Continue For
+                    InhaltBild4 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt4 + ".jpg"
                 Case 4
-                    GroupLabel5 = CategoryName5
-                    If CategoryName5 = "" Then Continue For
-                    PicturePool5 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName5 + ".jpg"
+                    Vorrat5 = Inhalt5
+                    If Inhalt5 = "" Then Continue For
+                    InhaltBild5 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt5 + ".jpg"
                 Case 5
-                    GroupLabel6 = CategoryName6
-                    If CategoryName6 = "" Then Continue For
-                    PicturePool6 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName6 + ".jpg"
+                    Vorrat6 = Inhalt6
+                    If Inhalt6 = "" Then Continue For
+                    InhaltBild6 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt6 + ".jpg"
                 Case 6
-                    GroupLabel7 = CategoryName7
-                    If CategoryName7 = "" Then Continue For
-                    PicturePool7 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName7 + ".jpg"
+                    Vorrat7 = Inhalt7
+                    If Inhalt7 = "" Then Continue For
+                    InhaltBild7 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt7 + ".jpg"
                 Case 7
-                    GroupLabel8 = CategoryName8
-                    If CategoryName8 = "" Then Continue For
-                    PicturePool8 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName8 + ".jpg"
+                    Vorrat8 = Inhalt8
+                    If Inhalt8 = "" Then Continue For
+                    InhaltBild8 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt8 + ".jpg"
                 Case 8
-                    GroupLabel9 = CategoryName9
-                    If CategoryName9 = "" Then Continue For
-                    PicturePool9 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName9 + ".jpg"
+                    Vorrat9 = Inhalt9
+                    If Inhalt9 = "" Then Continue For
+                    InhaltBild9 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt9 + ".jpg"
                 Case 9
-                    GroupLabel10 = CategoryName10
-                    If CategoryName10 = "" Then Continue For
-                    PicturePool10 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName10 + ".jpg"
+                    Vorrat10 = Inhalt10
+                    If Inhalt10 = "" Then Continue For
+                    InhaltBild10 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt10 + ".jpg"
                 Case 10
-                    GroupLabel11 = CategoryName11
-                    If CategoryName11 = "" Then Continue For
-                    PicturePool11 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName11 + ".jpg"
+                    Vorrat11 = Inhalt11
+                    If Inhalt11 = "" Then Continue For
+                    InhaltBild11 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt11 + ".jpg"
                 Case 11
-                    GroupLabel12 = CategoryName12
-                    If CategoryName12 = "" Then Continue For
-                    PicturePool12 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName12 + ".jpg"
+                    Vorrat12 = Inhalt12
+                    If Inhalt12 = "" Then Continue For
+                    InhaltBild12 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt12 + ".jpg"
                 Case 12
-                    GroupLabel13 = CategoryName13
-                    If CategoryName13 = "" Then Continue For
-                    PicturePool13 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName13 + ".jpg"
+                    Vorrat13 = Inhalt13
+                    If Inhalt13 = "" Then Continue For
+                    InhaltBild13 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt13 + ".jpg"
                 Case 13
-                    GroupLabel14 = CategoryName14
-                    If CategoryName14 = "" Then Continue For
-                    PicturePool14 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName14 + ".jpg"
+                    Vorrat14 = Inhalt14
+                    If Inhalt14 = "" Then Continue For
+                    InhaltBild14 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt14 + ".jpg"
                 Case 14
-                    GroupLabel15 = CategoryName15
-                    If CategoryName15 = "" Then Continue For
-                    PicturePool15 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName15 + ".jpg"
+                    Vorrat15 = Inhalt15
+                    If Inhalt15 = "" Then Continue For
+                    InhaltBild15 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt15 + ".jpg"
                 Case 15
-                    GroupLabel16 = CategoryName16
-                    If CategoryName16 = "" Then Continue For
-                    PicturePool16 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName16 + ".jpg"
+                    Vorrat16 = Inhalt16
+                    If Inhalt16 = "" Then Continue For
+                    InhaltBild16 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt16 + ".jpg"
                 Case 16
-                    GroupLabel17 = CategoryName17
-                    If CategoryName17 = "" Then Continue For
-                    PicturePool17 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName17 + ".jpg"
+                    Vorrat17 = Inhalt17
+                    If Inhalt17 = "" Then Continue For
+                    InhaltBild17 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt17 + ".jpg"
                 Case 17
-                    GroupLabel18 = CategoryName18
-                    If CategoryName18 = "" Then Continue For
-                    PicturePool18 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName18 + ".jpg"
+                    Vorrat18 = Inhalt18
+                    If Inhalt18 = "" Then Continue For
+                    InhaltBild18 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt18 + ".jpg"
                 Case 18
-                    GroupLabel19 = CategoryName19
-                    If CategoryName19 = "" Then Continue For
-                    PicturePool19 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName19 + ".jpg"
+                    Vorrat19 = Inhalt19
+                    If Inhalt19 = "" Then Continue For
+                    InhaltBild19 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt19 + ".jpg"
                 Case 19
-                    GroupLabel20 = CategoryName20
-                    If CategoryName20 = "" Then Continue For
-                    PicturePool20 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName20 + ".jpg"
+                    Vorrat20 = Inhalt20
+                    If Inhalt20 = "" Then Continue For
+                    InhaltBild20 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt20 + ".jpg"
                 Case 20
-                    GroupLabel21 = CategoryName21
-                    If CategoryName21 = "" Then Continue For
-                    PicturePool21 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName21 + ".jpg"
+                    Vorrat21 = Inhalt21
+                    If Inhalt21 = "" Then Continue For
+                    InhaltBild21 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt21 + ".jpg"
                 Case 21
-                    GroupLabel22 = CategoryName22
-                    If CategoryName22 = "" Then Continue For
-                    PicturePool22 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName22 + ".jpg"
+                    Vorrat22 = Inhalt22
+                    If Inhalt22 = "" Then Continue For
+                    InhaltBild22 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt22 + ".jpg"
                 Case 22
-                    GroupLabel23 = CategoryName23
-                    If CategoryName23 = "" Then Continue For
-                    PicturePool23 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName23 + ".jpg"
+                    Vorrat23 = Inhalt23
+                    If Inhalt23 = "" Then Continue For
+                    InhaltBild23 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt23 + ".jpg"
                 Case 23
-                    GroupLabel24 = CategoryName24
-                    If CategoryName24 = "" Then Continue For
-                    PicturePool24 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName24 + ".jpg"
+                    Vorrat24 = Inhalt24
+                    If Inhalt24 = "" Then Continue For
+                    InhaltBild24 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt24 + ".jpg"
                 Case 24
-                    GroupLabel25 = CategoryName25
-                    If CategoryName25 = "" Then Continue For
-                    PicturePool25 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName25 + ".jpg"
+                    Vorrat25 = Inhalt25
+                    If Inhalt25 = "" Then Continue For
+                    InhaltBild25 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt25 + ".jpg"
                 Case 25
-                    GroupLabel26 = CategoryName26
-                    If CategoryName26 = "" Then Continue For
-                    PicturePool26 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName26 + ".jpg"
+                    Vorrat26 = Inhalt26
+                    If Inhalt26 = "" Then Continue For
+                    InhaltBild26 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt26 + ".jpg"
                 Case 26
-                    GroupLabel27 = CategoryName27
-                    If CategoryName27 = "" Then Continue For
-                    PicturePool27 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName27 + ".jpg"
+                    Vorrat27 = Inhalt27
+                    If Inhalt27 = "" Then Continue For
+                    InhaltBild27 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt27 + ".jpg"
                 Case 27
-                    GroupLabel28 = CategoryName28
-                    If CategoryName28 = "" Then Continue For
-                    PicturePool28 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName28 + ".jpg"
+                    Vorrat28 = Inhalt28
+                    If Inhalt28 = "" Then Continue For
+                    InhaltBild28 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt28 + ".jpg"
                 Case 28
-                    GroupLabel29 = GroupName29
-                    If GroupName29 = "" Then Continue For
-                    PicturePool29 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + GroupName29 + ".jpg"
+                    Vorrat29 = Inhalt29
+                    If Inhalt29 = "" Then Continue For
+                    InhaltBild29 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt29 + ".jpg"
                 Case 29
-                    GroupLabel30 = CategoryName30
-                    If CategoryName30 = "" Then Continue For
-                    PicturePool30 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + CategoryName30 + ".jpg"
+                    Vorrat30 = Inhalt30
+                    If Inhalt30 = "" Then Continue For
+                    InhaltBild30 = Laufwerk + "VTTN\B\" + CurrentSelection + "\" + Inhalt30 + ".jpg"
             End Select
         Next
         ' These two calls run only after the loop, so every slot below AnzahlItems has been

@@ -28,248 +28,248 @@ Partial Public Class WordTrainerForm
         ' A slot is only taken while Gegenstand is still empty, so at most one item is chosen per
         ' call.
         If iZufallswert = 1 And Gegenstand = "" Then
-            If GroupLabel1 = "" Then
-                ' An empty GroupLabel marks a slot that was already drawn. Check = False tells the
+            If Vorrat1 = "" Then
+                ' An empty Vorrat marks a slot that was already drawn. Check = False tells the
                 ' caller that this draw produced nothing.
                 Check = False
             End If
-            If GroupLabel1 <> "" Then
-                ' Clearing GroupLabel1 takes the slot out of later draws, so each item is shown at
+            If Vorrat1 <> "" Then
+                ' Clearing Vorrat1 takes the slot out of later draws, so each item is shown at
                 ' most once.
-                Gegenstand = CategoryName1 : Buffer = PicturePool1 : GroupLabel1 = "" : Check = True
+                Gegenstand = Inhalt1 : Buffer = InhaltBild1 : Vorrat1 = "" : Check = True
             End If
 
         End If
         If iZufallswert = 2 And Gegenstand = "" Then
-            If GroupLabel2 = "" Then
+            If Vorrat2 = "" Then
                 Check = False
             End If
-            If GroupLabel2 <> "" Then
-                Gegenstand = CategoryName2 : Buffer = PicturePool2 : GroupLabel2 = "" : Check = True
+            If Vorrat2 <> "" Then
+                Gegenstand = Inhalt2 : Buffer = InhaltBild2 : Vorrat2 = "" : Check = True
             End If
         End If
         If iZufallswert = 3 And Gegenstand = "" Then
-            If GroupLabel3 = "" Then
+            If Vorrat3 = "" Then
                 Check = False
             End If
-            If GroupLabel3 <> "" Then
-                Buffer = PicturePool3 : Gegenstand = CategoryName3 : GroupLabel3 = "" : Check = True
+            If Vorrat3 <> "" Then
+                Buffer = InhaltBild3 : Gegenstand = Inhalt3 : Vorrat3 = "" : Check = True
             End If
         End If
         If iZufallswert = 4 And Gegenstand = "" Then
-            If GroupLabel4 = "" Then
+            If Vorrat4 = "" Then
                 Check = False
             End If
-            If GroupLabel4 <> "" Then
-                Gegenstand = CategoryName4 : Buffer = PicturePool4 : GroupLabel4 = "" : Check = True
+            If Vorrat4 <> "" Then
+                Gegenstand = Inhalt4 : Buffer = InhaltBild4 : Vorrat4 = "" : Check = True
             End If
         End If
         If iZufallswert = 5 And Gegenstand = "" Then
-            If GroupLabel5 = "" Then
+            If Vorrat5 = "" Then
                 Check = False
             End If
-            If GroupLabel5 <> "" Then
-                Gegenstand = CategoryName5 : Buffer = PicturePool5 : GroupLabel5 = "" : Check = True
+            If Vorrat5 <> "" Then
+                Gegenstand = Inhalt5 : Buffer = InhaltBild5 : Vorrat5 = "" : Check = True
             End If
         End If
         If iZufallswert = 6 And Gegenstand = "" Then
-            If GroupLabel6 = "" Then
+            If Vorrat6 = "" Then
                 Check = False
             End If
-            If GroupLabel6 <> "" Then
-                Gegenstand = CategoryName6 : Buffer = PicturePool6 : GroupLabel6 = "" : Check = True
+            If Vorrat6 <> "" Then
+                Gegenstand = Inhalt6 : Buffer = InhaltBild6 : Vorrat6 = "" : Check = True
             End If
         End If
         If iZufallswert = 7 And Gegenstand = "" Then
-            If GroupLabel7 = "" Then
+            If Vorrat7 = "" Then
                 Check = False
             End If
-            If GroupLabel7 <> "" Then
-                Gegenstand = CategoryName7 : Buffer = PicturePool7 : GroupLabel7 = "" : Check = True
+            If Vorrat7 <> "" Then
+                Gegenstand = Inhalt7 : Buffer = InhaltBild7 : Vorrat7 = "" : Check = True
             End If
         End If
         If iZufallswert = 8 And Gegenstand = "" Then
-            If GroupLabel8 = "" Then
+            If Vorrat8 = "" Then
                 Check = False
             End If
-            If GroupLabel8 <> "" Then
-                Gegenstand = CategoryName8 : Buffer = PicturePool8 : GroupLabel8 = "" : Check = True
+            If Vorrat8 <> "" Then
+                Gegenstand = Inhalt8 : Buffer = InhaltBild8 : Vorrat8 = "" : Check = True
             End If
         End If
         If iZufallswert = 9 And Gegenstand = "" Then
-            If GroupLabel9 = "" Then
+            If Vorrat9 = "" Then
                 Check = False
             End If
-            If GroupLabel9 <> "" Then
-                Gegenstand = CategoryName9 : Buffer = PicturePool9 : GroupLabel9 = "" : Check = True
+            If Vorrat9 <> "" Then
+                Gegenstand = Inhalt9 : Buffer = InhaltBild9 : Vorrat9 = "" : Check = True
             End If
         End If
         If iZufallswert = 10 And Gegenstand = "" Then
-            If GroupLabel10 = "" Then
+            If Vorrat10 = "" Then
                 Check = False
             End If
-            If GroupLabel10 <> "" Then
-                Gegenstand = CategoryName10 : Buffer = PicturePool10 : GroupLabel10 = "" : Check = True
+            If Vorrat10 <> "" Then
+                Gegenstand = Inhalt10 : Buffer = InhaltBild10 : Vorrat10 = "" : Check = True
             End If
         End If
         If iZufallswert = 11 And Gegenstand = "" Then
-            If GroupLabel11 = "" Then
+            If Vorrat11 = "" Then
                 Check = False
             End If
-            If GroupLabel11 <> "" Then
-                Gegenstand = CategoryName11 : Buffer = PicturePool11 : GroupLabel11 = "" : Check = True
+            If Vorrat11 <> "" Then
+                Gegenstand = Inhalt11 : Buffer = InhaltBild11 : Vorrat11 = "" : Check = True
             End If
         End If
         If iZufallswert = 12 And Gegenstand = "" Then
-            If GroupLabel12 = "" Then
+            If Vorrat12 = "" Then
                 Check = False
             End If
-            If GroupLabel12 <> "" Then
-                Gegenstand = CategoryName12 : Buffer = PicturePool12 : GroupLabel12 = "" : Check = True
+            If Vorrat12 <> "" Then
+                Gegenstand = Inhalt12 : Buffer = InhaltBild12 : Vorrat12 = "" : Check = True
             End If
         End If
         If iZufallswert = 13 And Gegenstand = "" Then
-            If GroupLabel13 = "" Then
+            If Vorrat13 = "" Then
                 Check = False
             End If
-            If GroupLabel13 <> "" Then
-                Buffer = PicturePool13 : Gegenstand = CategoryName13 : GroupLabel13 = "" : Check = True
+            If Vorrat13 <> "" Then
+                Buffer = InhaltBild13 : Gegenstand = Inhalt13 : Vorrat13 = "" : Check = True
             End If
         End If
         If iZufallswert = 14 And Gegenstand = "" Then
-            If GroupLabel14 = "" Then
+            If Vorrat14 = "" Then
                 Check = False
             End If
-            If GroupLabel14 <> "" Then
-                Gegenstand = CategoryName14 : Buffer = PicturePool14 : GroupLabel14 = "" : Check = True
+            If Vorrat14 <> "" Then
+                Gegenstand = Inhalt14 : Buffer = InhaltBild14 : Vorrat14 = "" : Check = True
             End If
         End If
         If iZufallswert = 15 And Gegenstand = "" Then
-            If GroupLabel15 = "" Then
+            If Vorrat15 = "" Then
                 Check = False
             End If
-            If GroupLabel15 <> "" Then
-                Gegenstand = CategoryName15 : Buffer = PicturePool15 : GroupLabel15 = "" : Check = True
+            If Vorrat15 <> "" Then
+                Gegenstand = Inhalt15 : Buffer = InhaltBild15 : Vorrat15 = "" : Check = True
             End If
         End If
         If iZufallswert = 16 And Gegenstand = "" Then
-            If GroupLabel16 = "" Then
+            If Vorrat16 = "" Then
                 Check = False
             End If
-            If GroupLabel16 <> "" Then
-                Gegenstand = CategoryName16 : Buffer = PicturePool16 : GroupLabel16 = "" : Check = True
+            If Vorrat16 <> "" Then
+                Gegenstand = Inhalt16 : Buffer = InhaltBild16 : Vorrat16 = "" : Check = True
             End If
         End If
         If iZufallswert = 17 And Gegenstand = "" Then
-            If GroupLabel17 = "" Then
+            If Vorrat17 = "" Then
                 Check = False
             End If
-            If GroupLabel17 <> "" Then
-                Gegenstand = CategoryName17 : Buffer = PicturePool17 : GroupLabel17 = "" : Check = True
+            If Vorrat17 <> "" Then
+                Gegenstand = Inhalt17 : Buffer = InhaltBild17 : Vorrat17 = "" : Check = True
             End If
         End If
         If iZufallswert = 18 And Gegenstand = "" Then
-            If GroupLabel18 = "" Then
+            If Vorrat18 = "" Then
                 Check = False
             End If
-            If GroupLabel18 <> "" Then
-                Gegenstand = CategoryName18 : Buffer = PicturePool18 : GroupLabel18 = "" : Check = True
+            If Vorrat18 <> "" Then
+                Gegenstand = Inhalt18 : Buffer = InhaltBild18 : Vorrat18 = "" : Check = True
             End If
         End If
         If iZufallswert = 19 And Gegenstand = "" Then
-            If GroupLabel19 = "" Then
+            If Vorrat19 = "" Then
                 Check = False
             End If
-            If GroupLabel19 <> "" Then
-                Gegenstand = CategoryName19 : Buffer = PicturePool19 : GroupLabel19 = "" : Check = True
+            If Vorrat19 <> "" Then
+                Gegenstand = Inhalt19 : Buffer = InhaltBild19 : Vorrat19 = "" : Check = True
             End If
         End If
         If iZufallswert = 20 And Gegenstand = "" Then
-            If GroupLabel20 = "" Then
+            If Vorrat20 = "" Then
                 Check = False
             End If
-            If GroupLabel20 <> "" Then
-                Gegenstand = CategoryName20 : Buffer = PicturePool20 : GroupLabel20 = "" : Check = True
+            If Vorrat20 <> "" Then
+                Gegenstand = Inhalt20 : Buffer = InhaltBild20 : Vorrat20 = "" : Check = True
             End If
         End If
         If iZufallswert = 21 And Gegenstand = "" Then
-            If GroupLabel21 = "" Then
+            If Vorrat21 = "" Then
                 Check = False
             End If
-            If GroupLabel21 <> "" Then
-                Gegenstand = CategoryName21 : Buffer = PicturePool21 : GroupLabel21 = "" : Check = True
+            If Vorrat21 <> "" Then
+                Gegenstand = Inhalt21 : Buffer = InhaltBild21 : Vorrat21 = "" : Check = True
             End If
         End If
         If iZufallswert = 22 And Gegenstand = "" Then
-            If GroupLabel22 = "" Then
+            If Vorrat22 = "" Then
                 Check = False
             End If
-            If GroupLabel22 <> "" Then
-                Gegenstand = CategoryName22 : Buffer = PicturePool22 : GroupLabel22 = "" : Check = True
+            If Vorrat22 <> "" Then
+                Gegenstand = Inhalt22 : Buffer = InhaltBild22 : Vorrat22 = "" : Check = True
             End If
         End If
         If iZufallswert = 23 And Gegenstand = "" Then
-            If GroupLabel23 = "" Then
+            If Vorrat23 = "" Then
                 Check = False
             End If
-            If GroupLabel23 <> "" Then
-                Buffer = PicturePool23 : Gegenstand = CategoryName23 : GroupLabel23 = "" : Check = True
+            If Vorrat23 <> "" Then
+                Buffer = InhaltBild23 : Gegenstand = Inhalt23 : Vorrat23 = "" : Check = True
             End If
         End If
         If iZufallswert = 24 And Gegenstand = "" Then
-            If GroupLabel24 = "" Then
+            If Vorrat24 = "" Then
                 Check = False
             End If
-            If GroupLabel24 <> "" Then
-                Gegenstand = CategoryName24 : Buffer = PicturePool24 : GroupLabel24 = "" : Check = True
+            If Vorrat24 <> "" Then
+                Gegenstand = Inhalt24 : Buffer = InhaltBild24 : Vorrat24 = "" : Check = True
             End If
         End If
         If iZufallswert = 25 And Gegenstand = "" Then
-            If GroupLabel25 = "" Then
+            If Vorrat25 = "" Then
                 Check = False
             End If
-            If GroupLabel25 <> "" Then
-                Gegenstand = CategoryName25 : Buffer = PicturePool25 : GroupLabel25 = "" : Check = True
+            If Vorrat25 <> "" Then
+                Gegenstand = Inhalt25 : Buffer = InhaltBild25 : Vorrat25 = "" : Check = True
             End If
         End If
         If iZufallswert = 26 And Gegenstand = "" Then
-            If GroupLabel26 = "" Then
+            If Vorrat26 = "" Then
                 Check = False
             End If
-            If GroupLabel26 <> "" Then
-                Gegenstand = CategoryName26 : Buffer = PicturePool26 : GroupLabel26 = "" : Check = True
+            If Vorrat26 <> "" Then
+                Gegenstand = Inhalt26 : Buffer = InhaltBild26 : Vorrat26 = "" : Check = True
             End If
         End If
         If iZufallswert = 27 And Gegenstand = "" Then
-            If GroupLabel27 = "" Then
+            If Vorrat27 = "" Then
                 Check = False
             End If
-            If GroupLabel27 <> "" Then
-                Gegenstand = CategoryName27 : Buffer = PicturePool27 : GroupLabel27 = "" : Check = True
+            If Vorrat27 <> "" Then
+                Gegenstand = Inhalt27 : Buffer = InhaltBild27 : Vorrat27 = "" : Check = True
             End If
         End If
         If iZufallswert = 28 And Gegenstand = "" Then
-            If GroupLabel28 = "" Then
+            If Vorrat28 = "" Then
                 Check = False
             End If
-            If GroupLabel28 <> "" Then
-                Gegenstand = CategoryName28 : Buffer = PicturePool28 : GroupLabel28 = "" : Check = True
+            If Vorrat28 <> "" Then
+                Gegenstand = Inhalt28 : Buffer = InhaltBild28 : Vorrat28 = "" : Check = True
             End If
         End If
         If iZufallswert = 29 And Gegenstand = "" Then
-            If GroupLabel29 = "" Then
+            If Vorrat29 = "" Then
                 Check = False
             End If
-            If GroupLabel29 <> "" Then
-                Gegenstand = GroupName29 : Buffer = PicturePool29 : GroupLabel29 = "" : Check = True
+            If Vorrat29 <> "" Then
+                Gegenstand = Inhalt29 : Buffer = InhaltBild29 : Vorrat29 = "" : Check = True
             End If
         End If
         If iZufallswert = 30 And Gegenstand = "" Then
-            If GroupLabel30 = "" Then
+            If Vorrat30 = "" Then
                 Check = False
             End If
-            If GroupLabel30 <> "" Then
-                Gegenstand = CategoryName30 : Buffer = PicturePool30 : GroupLabel30 = "" : Check = True
+            If Vorrat30 <> "" Then
+                Gegenstand = Inhalt30 : Buffer = InhaltBild30 : Vorrat30 = "" : Check = True
             End If
         End If
 

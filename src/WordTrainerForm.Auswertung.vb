@@ -279,94 +279,94 @@ Partial Public Class WordTrainerForm
 			Select Case ItemIndex
 				Case 1
 					Gegenstand1 = Weiter1
-					Bild1 = WordPool1
+					Bild1 = WeiterBild1
 				Case 2
 					Gegenstand2 = Weiter2
-					Bild2 = WordPool2
+					Bild2 = WeiterBild2
 				Case 3
 					Gegenstand3 = Weiter3
-					Bild3 = WordPool3
+					Bild3 = WeiterBild3
 				Case 4
 					Gegenstand4 = Weiter4
-					Bild4 = WordPool4
+					Bild4 = WeiterBild4
 				Case 5
 					Gegenstand5 = Weiter5
-					Bild5 = WordPool5
+					Bild5 = WeiterBild5
 				Case 6
 					Gegenstand6 = Weiter6
-					Bild6 = WordPool6
+					Bild6 = WeiterBild6
 				Case 7
 					Gegenstand7 = Weiter7
-					Bild7 = WordPool7
+					Bild7 = WeiterBild7
 				Case 8
 					Gegenstand8 = Weiter8
-					Bild8 = WordPool8
+					Bild8 = WeiterBild8
 				Case 9
 					Gegenstand9 = Weiter9
-					Bild9 = WordPool9
+					Bild9 = WeiterBild9
 				Case 10
 					Gegenstand10 = Weiter10
-					Bild10 = WordPool10
+					Bild10 = WeiterBild10
 				Case 11
 					Gegenstand11 = Weiter11
-					Bild11 = WordPool11
+					Bild11 = WeiterBild11
 				Case 12
 					Gegenstand12 = Weiter12
-					Bild12 = WordPool12
+					Bild12 = WeiterBild12
 				Case 13
 					Gegenstand13 = Weiter13
-					Bild13 = WordPool13
+					Bild13 = WeiterBild13
 				Case 14
 					Gegenstand14 = Weiter14
-					Bild14 = WordPool14
+					Bild14 = WeiterBild14
 				Case 15
 					Gegenstand15 = Weiter15
-					Bild15 = WordPool15
+					Bild15 = WeiterBild15
 				Case 16
 					Gegenstand16 = Weiter16
-					Bild16 = WordPool16
+					Bild16 = WeiterBild16
 				Case 17
 					Gegenstand17 = Weiter17
-					Bild17 = WordPool17
+					Bild17 = WeiterBild17
 				Case 18
 					Gegenstand18 = Weiter18
-					Bild18 = WordPool18
+					Bild18 = WeiterBild18
 				Case 19
 					Gegenstand19 = Weiter19
-					Bild19 = WordPool19
+					Bild19 = WeiterBild19
 				Case 20
 					Gegenstand20 = Weiter20
-					Bild20 = WordPool20
+					Bild20 = WeiterBild20
 				Case 21
 					Gegenstand21 = Weiter21
-					Bild21 = WordPool21
+					Bild21 = WeiterBild21
 				Case 22
 					Gegenstand22 = Weiter22
-					Bild22 = WordPool22
+					Bild22 = WeiterBild22
 				Case 23
 					Gegenstand23 = Weiter23
-					Bild23 = WordPool23
+					Bild23 = WeiterBild23
 				Case 24
 					Gegenstand24 = Weiter24
-					Bild24 = WordPool24
+					Bild24 = WeiterBild24
 				Case 25
 					Gegenstand25 = Weiter25
-					Bild25 = WordPool25
+					Bild25 = WeiterBild25
 				Case 26
 					Gegenstand26 = Weiter26
-					Bild26 = WordPool26
+					Bild26 = WeiterBild26
 				Case 27
 					Gegenstand27 = Weiter27
-					Bild27 = WordPool27
+					Bild27 = WeiterBild27
 				Case 28
 					Gegenstand28 = Weiter28
-					Bild28 = WordPool28
+					Bild28 = WeiterBild28
 				Case 29
 					Gegenstand29 = Weiter29
-					Bild29 = WordPool29
+					Bild29 = WeiterBild29
 				Case 30
 					Gegenstand30 = Weiter30
-					Bild30 = WordPool30
+					Bild30 = WeiterBild30
 			End Select
 		Next ItemIndex
 		Weiter = 0

@@ -36,7 +36,7 @@ Partial Public Class WordTrainerForm
             If Vorrat1 <> "" Then
                 ' Clearing Vorrat1 takes the slot out of later draws, so each item is shown at
                 ' most once.
-                Gegenstand = Inhalt1 : Buffer = InhaltBild1 : Vorrat1 = "" : Check = True
+                Gegenstand = Inhalt1 : GegenstandBild = InhaltBild1 : Vorrat1 = "" : Check = True
             End If
 
         End If
@@ -45,7 +45,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat2 <> "" Then
-                Gegenstand = Inhalt2 : Buffer = InhaltBild2 : Vorrat2 = "" : Check = True
+                Gegenstand = Inhalt2 : GegenstandBild = InhaltBild2 : Vorrat2 = "" : Check = True
             End If
         End If
         If iZufallswert = 3 And Gegenstand = "" Then
@@ -53,7 +53,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat3 <> "" Then
-                Buffer = InhaltBild3 : Gegenstand = Inhalt3 : Vorrat3 = "" : Check = True
+                GegenstandBild = InhaltBild3 : Gegenstand = Inhalt3 : Vorrat3 = "" : Check = True
             End If
         End If
         If iZufallswert = 4 And Gegenstand = "" Then
@@ -61,7 +61,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat4 <> "" Then
-                Gegenstand = Inhalt4 : Buffer = InhaltBild4 : Vorrat4 = "" : Check = True
+                Gegenstand = Inhalt4 : GegenstandBild = InhaltBild4 : Vorrat4 = "" : Check = True
             End If
         End If
         If iZufallswert = 5 And Gegenstand = "" Then
@@ -69,7 +69,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat5 <> "" Then
-                Gegenstand = Inhalt5 : Buffer = InhaltBild5 : Vorrat5 = "" : Check = True
+                Gegenstand = Inhalt5 : GegenstandBild = InhaltBild5 : Vorrat5 = "" : Check = True
             End If
         End If
         If iZufallswert = 6 And Gegenstand = "" Then
@@ -77,7 +77,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat6 <> "" Then
-                Gegenstand = Inhalt6 : Buffer = InhaltBild6 : Vorrat6 = "" : Check = True
+                Gegenstand = Inhalt6 : GegenstandBild = InhaltBild6 : Vorrat6 = "" : Check = True
             End If
         End If
         If iZufallswert = 7 And Gegenstand = "" Then
@@ -85,7 +85,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat7 <> "" Then
-                Gegenstand = Inhalt7 : Buffer = InhaltBild7 : Vorrat7 = "" : Check = True
+                Gegenstand = Inhalt7 : GegenstandBild = InhaltBild7 : Vorrat7 = "" : Check = True
             End If
         End If
         If iZufallswert = 8 And Gegenstand = "" Then
@@ -93,7 +93,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat8 <> "" Then
-                Gegenstand = Inhalt8 : Buffer = InhaltBild8 : Vorrat8 = "" : Check = True
+                Gegenstand = Inhalt8 : GegenstandBild = InhaltBild8 : Vorrat8 = "" : Check = True
             End If
         End If
         If iZufallswert = 9 And Gegenstand = "" Then
@@ -101,7 +101,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat9 <> "" Then
-                Gegenstand = Inhalt9 : Buffer = InhaltBild9 : Vorrat9 = "" : Check = True
+                Gegenstand = Inhalt9 : GegenstandBild = InhaltBild9 : Vorrat9 = "" : Check = True
             End If
         End If
         If iZufallswert = 10 And Gegenstand = "" Then
@@ -109,7 +109,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat10 <> "" Then
-                Gegenstand = Inhalt10 : Buffer = InhaltBild10 : Vorrat10 = "" : Check = True
+                Gegenstand = Inhalt10 : GegenstandBild = InhaltBild10 : Vorrat10 = "" : Check = True
             End If
         End If
         If iZufallswert = 11 And Gegenstand = "" Then
@@ -117,7 +117,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat11 <> "" Then
-                Gegenstand = Inhalt11 : Buffer = InhaltBild11 : Vorrat11 = "" : Check = True
+                Gegenstand = Inhalt11 : GegenstandBild = InhaltBild11 : Vorrat11 = "" : Check = True
             End If
         End If
         If iZufallswert = 12 And Gegenstand = "" Then
@@ -125,7 +125,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat12 <> "" Then
-                Gegenstand = Inhalt12 : Buffer = InhaltBild12 : Vorrat12 = "" : Check = True
+                Gegenstand = Inhalt12 : GegenstandBild = InhaltBild12 : Vorrat12 = "" : Check = True
             End If
         End If
         If iZufallswert = 13 And Gegenstand = "" Then
@@ -133,7 +133,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat13 <> "" Then
-                Buffer = InhaltBild13 : Gegenstand = Inhalt13 : Vorrat13 = "" : Check = True
+                GegenstandBild = InhaltBild13 : Gegenstand = Inhalt13 : Vorrat13 = "" : Check = True
             End If
         End If
         If iZufallswert = 14 And Gegenstand = "" Then
@@ -141,7 +141,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat14 <> "" Then
-                Gegenstand = Inhalt14 : Buffer = InhaltBild14 : Vorrat14 = "" : Check = True
+                Gegenstand = Inhalt14 : GegenstandBild = InhaltBild14 : Vorrat14 = "" : Check = True
             End If
         End If
         If iZufallswert = 15 And Gegenstand = "" Then
@@ -149,7 +149,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat15 <> "" Then
-                Gegenstand = Inhalt15 : Buffer = InhaltBild15 : Vorrat15 = "" : Check = True
+                Gegenstand = Inhalt15 : GegenstandBild = InhaltBild15 : Vorrat15 = "" : Check = True
             End If
         End If
         If iZufallswert = 16 And Gegenstand = "" Then
@@ -157,7 +157,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat16 <> "" Then
-                Gegenstand = Inhalt16 : Buffer = InhaltBild16 : Vorrat16 = "" : Check = True
+                Gegenstand = Inhalt16 : GegenstandBild = InhaltBild16 : Vorrat16 = "" : Check = True
             End If
         End If
         If iZufallswert = 17 And Gegenstand = "" Then
@@ -165,7 +165,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat17 <> "" Then
-                Gegenstand = Inhalt17 : Buffer = InhaltBild17 : Vorrat17 = "" : Check = True
+                Gegenstand = Inhalt17 : GegenstandBild = InhaltBild17 : Vorrat17 = "" : Check = True
             End If
         End If
         If iZufallswert = 18 And Gegenstand = "" Then
@@ -173,7 +173,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat18 <> "" Then
-                Gegenstand = Inhalt18 : Buffer = InhaltBild18 : Vorrat18 = "" : Check = True
+                Gegenstand = Inhalt18 : GegenstandBild = InhaltBild18 : Vorrat18 = "" : Check = True
             End If
         End If
         If iZufallswert = 19 And Gegenstand = "" Then
@@ -181,7 +181,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat19 <> "" Then
-                Gegenstand = Inhalt19 : Buffer = InhaltBild19 : Vorrat19 = "" : Check = True
+                Gegenstand = Inhalt19 : GegenstandBild = InhaltBild19 : Vorrat19 = "" : Check = True
             End If
         End If
         If iZufallswert = 20 And Gegenstand = "" Then
@@ -189,7 +189,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat20 <> "" Then
-                Gegenstand = Inhalt20 : Buffer = InhaltBild20 : Vorrat20 = "" : Check = True
+                Gegenstand = Inhalt20 : GegenstandBild = InhaltBild20 : Vorrat20 = "" : Check = True
             End If
         End If
         If iZufallswert = 21 And Gegenstand = "" Then
@@ -197,7 +197,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat21 <> "" Then
-                Gegenstand = Inhalt21 : Buffer = InhaltBild21 : Vorrat21 = "" : Check = True
+                Gegenstand = Inhalt21 : GegenstandBild = InhaltBild21 : Vorrat21 = "" : Check = True
             End If
         End If
         If iZufallswert = 22 And Gegenstand = "" Then
@@ -205,7 +205,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat22 <> "" Then
-                Gegenstand = Inhalt22 : Buffer = InhaltBild22 : Vorrat22 = "" : Check = True
+                Gegenstand = Inhalt22 : GegenstandBild = InhaltBild22 : Vorrat22 = "" : Check = True
             End If
         End If
         If iZufallswert = 23 And Gegenstand = "" Then
@@ -213,7 +213,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat23 <> "" Then
-                Buffer = InhaltBild23 : Gegenstand = Inhalt23 : Vorrat23 = "" : Check = True
+                GegenstandBild = InhaltBild23 : Gegenstand = Inhalt23 : Vorrat23 = "" : Check = True
             End If
         End If
         If iZufallswert = 24 And Gegenstand = "" Then
@@ -221,7 +221,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat24 <> "" Then
-                Gegenstand = Inhalt24 : Buffer = InhaltBild24 : Vorrat24 = "" : Check = True
+                Gegenstand = Inhalt24 : GegenstandBild = InhaltBild24 : Vorrat24 = "" : Check = True
             End If
         End If
         If iZufallswert = 25 And Gegenstand = "" Then
@@ -229,7 +229,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat25 <> "" Then
-                Gegenstand = Inhalt25 : Buffer = InhaltBild25 : Vorrat25 = "" : Check = True
+                Gegenstand = Inhalt25 : GegenstandBild = InhaltBild25 : Vorrat25 = "" : Check = True
             End If
         End If
         If iZufallswert = 26 And Gegenstand = "" Then
@@ -237,7 +237,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat26 <> "" Then
-                Gegenstand = Inhalt26 : Buffer = InhaltBild26 : Vorrat26 = "" : Check = True
+                Gegenstand = Inhalt26 : GegenstandBild = InhaltBild26 : Vorrat26 = "" : Check = True
             End If
         End If
         If iZufallswert = 27 And Gegenstand = "" Then
@@ -245,7 +245,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat27 <> "" Then
-                Gegenstand = Inhalt27 : Buffer = InhaltBild27 : Vorrat27 = "" : Check = True
+                Gegenstand = Inhalt27 : GegenstandBild = InhaltBild27 : Vorrat27 = "" : Check = True
             End If
         End If
         If iZufallswert = 28 And Gegenstand = "" Then
@@ -253,7 +253,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat28 <> "" Then
-                Gegenstand = Inhalt28 : Buffer = InhaltBild28 : Vorrat28 = "" : Check = True
+                Gegenstand = Inhalt28 : GegenstandBild = InhaltBild28 : Vorrat28 = "" : Check = True
             End If
         End If
         If iZufallswert = 29 And Gegenstand = "" Then
@@ -261,7 +261,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat29 <> "" Then
-                Gegenstand = Inhalt29 : Buffer = InhaltBild29 : Vorrat29 = "" : Check = True
+                Gegenstand = Inhalt29 : GegenstandBild = InhaltBild29 : Vorrat29 = "" : Check = True
             End If
         End If
         If iZufallswert = 30 And Gegenstand = "" Then
@@ -269,7 +269,7 @@ Partial Public Class WordTrainerForm
                 Check = False
             End If
             If Vorrat30 <> "" Then
-                Gegenstand = Inhalt30 : Buffer = InhaltBild30 : Vorrat30 = "" : Check = True
+                Gegenstand = Inhalt30 : GegenstandBild = InhaltBild30 : Vorrat30 = "" : Check = True
             End If
         End If
 

@@ -98,7 +98,7 @@ Partial Public Class WordTrainerForm
 
     Private CurrentSelection As String
 
-    Private Buffer As String
+    Private GegenstandBild As String
     Private InhaltBild1 As String
     Private InhaltBild2 As String
     Private InhaltBild3 As String
@@ -131,36 +131,36 @@ Partial Public Class WordTrainerForm
     Private InhaltBild30 As String
 
     Private CurrentWord As String
-    Private WordPool1 As String
-    Private WordPool2 As String
-    Private WordPool3 As String
-    Private WordPool4 As String
-    Private WordPool5 As String
-    Private WordPool6 As String
-    Private WordPool7 As String
-    Private WordPool8 As String
-    Private WordPool9 As String
-    Private WordPool10 As String
-    Private WordPool11 As String
-    Private WordPool12 As String
-    Private WordPool13 As String
-    Private WordPool14 As String
-    Private WordPool15 As String
-    Private WordPool16 As String
-    Private WordPool17 As String
-    Private WordPool18 As String
-    Private WordPool19 As String
-    Private WordPool20 As String
-    Private WordPool21 As String
-    Private WordPool22 As String
-    Private WordPool23 As String
-    Private WordPool24 As String
-    Private WordPool25 As String
-    Private WordPool26 As String
-    Private WordPool27 As String
-    Private WordPool28 As String
-    Private WordPool29 As String
-    Private WordPool30 As String
+    Private WeiterBild1 As String
+    Private WeiterBild2 As String
+    Private WeiterBild3 As String
+    Private WeiterBild4 As String
+    Private WeiterBild5 As String
+    Private WeiterBild6 As String
+    Private WeiterBild7 As String
+    Private WeiterBild8 As String
+    Private WeiterBild9 As String
+    Private WeiterBild10 As String
+    Private WeiterBild11 As String
+    Private WeiterBild12 As String
+    Private WeiterBild13 As String
+    Private WeiterBild14 As String
+    Private WeiterBild15 As String
+    Private WeiterBild16 As String
+    Private WeiterBild17 As String
+    Private WeiterBild18 As String
+    Private WeiterBild19 As String
+    Private WeiterBild20 As String
+    Private WeiterBild21 As String
+    Private WeiterBild22 As String
+    Private WeiterBild23 As String
+    Private WeiterBild24 As String
+    Private WeiterBild25 As String
+    Private WeiterBild26 As String
+    Private WeiterBild27 As String
+    Private WeiterBild28 As String
+    Private WeiterBild29 As String
+    Private WeiterBild30 As String
 
     Private Bild As String
     ''' <summary>
@@ -588,96 +588,96 @@ Partial Public Class WordTrainerForm
             Select Case Zähler
                 Case 1
                     Gegenstand1 = Gegenstand
-                    ' Buffer is copied along with Gegenstand, so a slot's word and its picture
+                    ' GegenstandBild is copied along with Gegenstand, so a slot's word and its picture
                     ' always come from the same accepted draw.
-                    Bild1 = Buffer
+                    Bild1 = GegenstandBild
                 Case 2
                     Gegenstand2 = Gegenstand
-                    Bild2 = Buffer
+                    Bild2 = GegenstandBild
                 Case 3
                     Gegenstand3 = Gegenstand
-                    Bild3 = Buffer
+                    Bild3 = GegenstandBild
                 Case 4
                     Gegenstand4 = Gegenstand
-                    Bild4 = Buffer
+                    Bild4 = GegenstandBild
                 Case 5
                     Gegenstand5 = Gegenstand
-                    Bild5 = Buffer
+                    Bild5 = GegenstandBild
                 Case 6
                     Gegenstand6 = Gegenstand
-                    Bild6 = Buffer
+                    Bild6 = GegenstandBild
                 Case 7
                     Gegenstand7 = Gegenstand
-                    Bild7 = Buffer
+                    Bild7 = GegenstandBild
                 Case 8
                     Gegenstand8 = Gegenstand
-                    Bild8 = Buffer
+                    Bild8 = GegenstandBild
                 Case 9
                     Gegenstand9 = Gegenstand
-                    Bild9 = Buffer
+                    Bild9 = GegenstandBild
                 Case 10
                     Gegenstand10 = Gegenstand
-                    Bild10 = Buffer
+                    Bild10 = GegenstandBild
                 Case 11
                     Gegenstand11 = Gegenstand
-                    Bild11 = Buffer
+                    Bild11 = GegenstandBild
                 Case 12
                     Gegenstand12 = Gegenstand
-                    Bild12 = Buffer
+                    Bild12 = GegenstandBild
                 Case 13
                     Gegenstand13 = Gegenstand
-                    Bild13 = Buffer
+                    Bild13 = GegenstandBild
                 Case 14
                     Gegenstand14 = Gegenstand
-                    Bild14 = Buffer
+                    Bild14 = GegenstandBild
                 Case 15
                     Gegenstand15 = Gegenstand
-                    Bild15 = Buffer
+                    Bild15 = GegenstandBild
                 Case 16
                     Gegenstand16 = Gegenstand
-                    Bild16 = Buffer
+                    Bild16 = GegenstandBild
                 Case 17
                     Gegenstand17 = Gegenstand
-                    Bild17 = Buffer
+                    Bild17 = GegenstandBild
                 Case 18
                     Gegenstand18 = Gegenstand
-                    Bild18 = Buffer
+                    Bild18 = GegenstandBild
                 Case 19
                     Gegenstand19 = Gegenstand
-                    Bild19 = Buffer
+                    Bild19 = GegenstandBild
                 Case 20
                     Gegenstand20 = Gegenstand
-                    Bild20 = Buffer
+                    Bild20 = GegenstandBild
                 Case 21
                     Gegenstand21 = Gegenstand
-                    Bild21 = Buffer
+                    Bild21 = GegenstandBild
                 Case 22
                     Gegenstand22 = Gegenstand
-                    Bild22 = Buffer
+                    Bild22 = GegenstandBild
                 Case 23
                     Gegenstand23 = Gegenstand
-                    Bild23 = Buffer
+                    Bild23 = GegenstandBild
                 Case 24
                     Gegenstand24 = Gegenstand
-                    Bild24 = Buffer
+                    Bild24 = GegenstandBild
                 Case 25
                     Gegenstand25 = Gegenstand
-                    Bild25 = Buffer
+                    Bild25 = GegenstandBild
                 Case 26
                     Gegenstand26 = Gegenstand
-                    Bild26 = Buffer
+                    Bild26 = GegenstandBild
                 Case 27
                     Gegenstand27 = Gegenstand
-                    Bild27 = Buffer
+                    Bild27 = GegenstandBild
                 Case 28
                     Gegenstand28 = Gegenstand
-                    Bild28 = Buffer
+                    Bild28 = GegenstandBild
                 Case 29
                     Gegenstand29 = Gegenstand
-                    Bild29 = Buffer
+                    Bild29 = GegenstandBild
                 Case 30
                     Gegenstand30 = Gegenstand
-                    Bild30 = Buffer
+                    Bild30 = GegenstandBild
             End Select
         Next Zähler
 

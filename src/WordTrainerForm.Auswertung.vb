@@ -112,7 +112,7 @@ Partial Public Class WordTrainerForm
 	Public Sub Applaus()
 		Prüf = True
 		Richtigzahl = Richtigzahl + 1
-		Attempt = Attempt + 1
+		Antwortzahl = Antwortzahl + 1
 		ItemIndex = ItemIndex + 1
 		cmdButton1.ForeColor = Color.GreenYellow
 		cmdButton1.Show()
@@ -152,7 +152,7 @@ Partial Public Class WordTrainerForm
 		cmdButton1.ForeColor = Color.Red
 		cmdButton1.Show()
 		ItemIndex = ItemIndex + 1
-		Attempt = Attempt + 1
+		Antwortzahl = Antwortzahl + 1
 		' The message quotes the typed word, so it is built before txtWort is cleared below.
 		cmdButton1.Text = Gegenstand & " " & "nicht" & " " & txtWort.Text
 		cmdButton1.AccessibleName = Gegenstand & " " & "nicht" & " " & txtWort.Text
@@ -480,12 +480,12 @@ Partial Public Class WordTrainerForm
 		
 		' Str puts a leading space before non-negative numbers, so 7 right of 10 reads " 7 von  10
 		' richtig!".
-		cmdButton1.Text = Str(Richtigzahl) & " " & "von" & " " & Str(Attempt) & " " & "richtig!"
-		cmdButton1.AccessibleName = Str(Richtigzahl) & " " & "von" & " " & Str(Attempt) & " " & "richtig!"
+		cmdButton1.Text = Str(Richtigzahl) & " " & "von" & " " & Str(Antwortzahl) & " " & "richtig!"
+		cmdButton1.AccessibleName = Str(Richtigzahl) & " " & "von" & " " & Str(Antwortzahl) & " " & "richtig!"
 		txtErgebnis.Text = txtErgebnis.Text & " " & Gegenstand
 		ListBox1.Items.Add(txtErgebnis.Text)
 		txtErgebnis.Text = ""
-		ListBox1.Items.Add(Str(Richtigzahl) & " " & "von" & " " & Str(Attempt) & " " & "richtig!")
+		ListBox1.Items.Add(Str(Richtigzahl) & " " & "von" & " " & Str(Antwortzahl) & " " & "richtig!")
 		ListBox1.Items.Add(TimeString)
 		
 		' AndAlso skips the division until more than 16 passes are counted. For example, Pass 18

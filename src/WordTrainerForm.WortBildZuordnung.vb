@@ -24,7 +24,7 @@ Partial Public Class WordTrainerForm
         ' counts.
         Checkname = False
         LineTotal = 0
-        Attempts = 0
+        Korrekturschritt = 0
 
         ' The reset runs before the result line is written. Because ItemIndex is 0 afterwards, the
         ' block below also runs in the same call, with txtWort already emptied.
@@ -72,13 +72,13 @@ Partial Public Class WordTrainerForm
                 ' locked while the image is in use.
                 picWort.Image = Image.FromFile(Bild1)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
 
         ' The blocks for 2 to 30 all follow the same steps: log, wrap, switch the word, play the
-        ' sound, load the picture, set HitIndex. None of them changes ItemIndex, so at most one
+        ' sound, load the picture, set Wortlänge. None of them changes ItemIndex, so at most one
         ' block runs per call.
         If ItemIndex = 2 Then
             ' This is appended before Gegenstand is switched below. The text added is whatever
@@ -90,7 +90,7 @@ Partial Public Class WordTrainerForm
 
             End If
             ' The switch must follow the log line, because the sound path, the picture and
-            ' HitIndex all use the new value.
+            ' Wortlänge all use the new value.
             Gegenstand = Gegenstand2
             If SoundCheck = True Then
                 Dim SoundFile As String
@@ -102,9 +102,9 @@ Partial Public Class WordTrainerForm
                 ' The previous image is simply replaced in picWort.
                 picWort.Image = Image.FromFile(Bild2)
             End If
-            ' HitIndex is the length of the word; for "Ball" it is 4. Len returns 0 for a word
+            ' Wortlänge is the length of the word; for "Ball" it is 4. Len returns 0 for a word
             ' that is Nothing.
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -124,7 +124,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild3)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -143,7 +143,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild4)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -162,7 +162,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild5)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
 
         End If
@@ -182,7 +182,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild6)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -201,7 +201,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild7)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -220,7 +220,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild8)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -239,7 +239,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild9)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -258,7 +258,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild10)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -277,7 +277,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild11)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -296,7 +296,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild12)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -315,7 +315,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild13)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -334,7 +334,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild14)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -353,7 +353,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild15)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -372,7 +372,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild16)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -391,7 +391,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild17)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -410,7 +410,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild18)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -429,7 +429,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild19)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -448,7 +448,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild20)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -467,7 +467,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild21)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -486,7 +486,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild22)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -505,7 +505,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild23)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -524,7 +524,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild24)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -543,7 +543,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild25)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -562,7 +562,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild26)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -581,7 +581,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild27)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -600,7 +600,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild28)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -619,7 +619,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild29)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 
@@ -640,7 +640,7 @@ Partial Public Class WordTrainerForm
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild30)
             End If
-            HitIndex = Len(Gegenstand)
+            Wortlänge = Len(Gegenstand)
             txtWort.Focus()
         End If
 

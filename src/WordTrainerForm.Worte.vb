@@ -299,9 +299,9 @@ Partial Public Class WordTrainerForm
                 ' The input is compared against the prefix of the target with the same length. For
                 ' example, "Hau" against "Haus" compares Left("Haus", 3) = "Hau" and counts as
                 ' correct.
-                PlayIndex = Len(txtWort.Text)
-                If PlayIndex <= HitIndex Then
-                    If Microsoft.VisualBasic.Left(Gegenstand, PlayIndex) <> txtWort.Text Then
+                Eingabelänge = Len(txtWort.Text)
+                If Eingabelänge <= Wortlänge Then
+                    If Microsoft.VisualBasic.Left(Gegenstand, Eingabelänge) <> txtWort.Text Then
                         LineTotal = LineTotal + 1
                         Übergabe = True
                         txtErgebnis.Text = txtErgebnis.Text & " " & txtWort.Text & ", "
@@ -315,33 +315,33 @@ Partial Public Class WordTrainerForm
                         ' schwer, Phase is 0, so the first mismatch makes LineTotal 1 and goes
                         ' straight to the error branch.
                         If LineTotal <= Phase Then
-                            If Attempts = 1 Then
-                                ' The order of the three Attempts checks matters. On a second miss
+                            If Korrekturschritt = 1 Then
+                                ' The order of the three Korrekturschritt checks matters. On a second miss
                                 ' this block sets 2, the block for 0 is then skipped, and the
                                 ' check for 2 resets the cycle to 0 in the same call. If the block
                                 ' for 0 came first, one miss would run through two steps.
-                                Attempts = 2
+                                Korrekturschritt = 2
                                 sndPlaySound(Laufwerk & "VTTN\Org\Ding.wav", 1)
                                 Fehlerzahl = Fehlerzahl + 1
-                                txtWort.Text = Microsoft.VisualBasic.Left(Gegenstand, PlayIndex)
-                                txtWort.SelectionStart = PlayIndex
+                                txtWort.Text = Microsoft.VisualBasic.Left(Gegenstand, Eingabelänge)
+                                txtWort.SelectionStart = Eingabelänge
                             End If
-                            If Attempts = 0 Then
-                                Attempts = 1
+                            If Korrekturschritt = 0 Then
+                                Korrekturschritt = 1
                                 sndPlaySound(Laufwerk & "VTTN\Org\Ding.wav", 1)
                                 Fehlerzahl = Fehlerzahl + 1
                                 ' The first miss in a cycle only removes the last typed letter.
                                 ' The second miss replaces the input with the correct prefix of
                                 ' Gegenstand.
-                                txtWort.Text = Microsoft.VisualBasic.Left(txtWort.Text, PlayIndex - 1)
+                                txtWort.Text = Microsoft.VisualBasic.Left(txtWort.Text, Eingabelänge - 1)
                                 If Zähler = txtWort.Text.Length Then
-                                    Microsoft.VisualBasic.Left(Gegenstand, PlayIndex)
+                                    Microsoft.VisualBasic.Left(Gegenstand, Eingabelänge)
                                 End If
                                 Zähler = txtWort.Text.Length
-                                txtWort.SelectionStart = PlayIndex
+                                txtWort.SelectionStart = Eingabelänge
                             End If
-                            If Attempts = 2 Then
-                                Attempts = 0
+                            If Korrekturschritt = 2 Then
+                                Korrekturschritt = 0
                             End If
                         Else
 
@@ -352,14 +352,14 @@ Partial Public Class WordTrainerForm
                 End If
                 ' This also runs when the last typed letter was a mismatch, because it only tests
                 ' the length of the input.
-                If PlayIndex = HitIndex Then AnzeigeA()
+                If Eingabelänge = Wortlänge Then AnzeigeA()
             End If
         End If
     End Sub
     Sub PrüfName()
         Dim Name As Object
         Richtigzahl = 0
-        Attempt = 0
+        Antwortzahl = 0
         ' Dir with a pattern returns the first matching file name, and each later Dir() call
         ' returns the next one. An empty string means there are no more matches, so an empty
         ' first result ends the search at Fertig before Dir() is called.

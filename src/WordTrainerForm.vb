@@ -78,16 +78,16 @@ Partial Public Class WordTrainerForm
     Private Trefferzähler As Integer
     Private Phase As Integer
     Private ItemIndex As Integer
-    Private HitIndex As Integer
-    Private PlayIndex As Integer
+    Private Wortlänge As Integer
+    Private Eingabelänge As Integer
     Private LoopIndex As Integer
     Private LineTotal As Integer
     Private MatchCounter As Integer
-    Private Attempt As Integer
+    Private Antwortzahl As Integer
     Private Pass As Integer
     Private Repeat As Integer
     Private [Step] As Integer
-    Private Attempts As Integer
+    Private Korrekturschritt As Integer
     Private LineIndex As Integer
     Private Fehlerzahl As Integer
     Private Richtigzahl As Integer
@@ -469,11 +469,11 @@ Partial Public Class WordTrainerForm
 
         MatchCounter = 1
         LineTotal = 0
-        Attempt = 0
+        Antwortzahl = 0
         Phase = 0
 
         'Laufwerk
-        Attempts = 0
+        Korrekturschritt = 0
         ' LaufwerkSuchen, at the end of this method, replaces this with the root of the current
         ' directory's drive.
         Laufwerk = "C:\"
@@ -530,7 +530,7 @@ Partial Public Class WordTrainerForm
 
         ItemIndex = 0
         MatchCounter = 1
-        Attempt = 0
+        Antwortzahl = 0
         Pass = 0
 
         Gegenstand1 = ""

@@ -194,7 +194,7 @@ Partial Public Class WordTrainerForm
 
     End Sub
 
-    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFont.Click
+    Private Sub mnuFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFont.Click
         ' The dialog result is not checked. On Cancel, Font keeps its prior value, so both
         ' controls get the font they already had.
         FontDialog1.ShowDialog()

@@ -650,7 +650,7 @@ Partial Public Class WordTrainerForm
             txtWort.Font = FontDialog1.Font
 	End Sub
 	
-	Sub mnuFarbe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHintergrund.Click
+	Sub mnuHintergrund_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHintergrund.Click
             ' The dialog result is not checked. On Cancel, the dialog's current Color is applied
             ' again.
             ColorDialog1.ShowDialog()

@@ -442,7 +442,7 @@ Partial Public Class WordTrainerForm
     ''' The Ansi alias passes the file path to sndPlaySoundA as an ANSI string. The call returns
     ''' before the sound has finished.
     ''' </summary>
-    Public Declare Ansi Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal ipszSoundName As String, ByVal uFlags As Integer) As Integer
+    Public Declare Ansi Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Integer) As Integer
 
     ''' <summary>
     ''' Windows Forms and the common dialogs on this form need a single-threaded apartment.

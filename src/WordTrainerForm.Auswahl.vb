@@ -174,14 +174,12 @@ Partial Public Class WordTrainerForm
 
     Private Sub frmWortVTTN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Verzeichniss_str As String
         ' CurDir() returns the process working directory, which can differ from the program folder
         ' when started from a shortcut or another folder.
-        Verzeichniss_str = CurDir()
         ' Keeps the first three characters, including the trailing backslash, so file paths are
         ' appended directly. Example: "D:\Apps\Trainer" gives "D:\". A path without a drive
         ' letter, such as "\\server\share", gives "\\s".
-        Laufwerk = VB.Left(Verzeichniss_str, 3)
+        Laufwerk = VB.Left(CurDir(), 3)
 
         ' Image.FromFile throws if the file is missing, and the file stays locked while the image
         ' is in use.

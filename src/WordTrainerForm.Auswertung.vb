@@ -569,8 +569,8 @@ Partial Public Class WordTrainerForm
             ' A first save finds no learner's file and has nothing to keep. Otherwise its old lines
             ' are appended after the current entries, so the rewrite below keeps earlier results.
             ' After a save or Öffnen the list holds them already, and they are not read again.
-            If Not CheckSchreibErgebnis AndAlso IO.File.Exists(Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt") Then
-                FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
+            If Not CheckSchreibErgebnis AndAlso IO.File.Exists(Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt") Then
+                FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Input)
                 While Not EOF(1)
                     Zeile = LineInput(1)
                     ' WriteLine wraps each string in quotes, so cutting the first and last character
@@ -584,7 +584,7 @@ Partial Public Class WordTrainerForm
             End If
             ' Output mode truncates the file, which is why the Input handle is closed first. Every
             ' file handler here uses file number 1, so only one can be open at a time.
-            FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Output)
+            FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Output)
             ' LineIndex counts the lines, so the word being asked (ItemIndex) stays. Reading
             ' through SelectedIndex leaves the last entry selected.
             For LineIndex = 0 To ListBox1.Items.Count - 1
@@ -602,9 +602,9 @@ Partial Public Class WordTrainerForm
 	''' </summary>
 	Public Sub mnuErgebnisÖffnen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuErgebnisÖffnen.Click
             ' A learner who has never saved has no file, and the list stays as it is.
-            If Not IO.File.Exists(Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt") Then Exit Sub
+            If Not IO.File.Exists(Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt") Then Exit Sub
             ListBox1.Items.Clear()
-            FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
+            FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Input)
             While Not EOF(1)
                 Zeile = LineInput(1)
                 Zeile = VB.Left(Zeile, Len(Zeile) - 1)
@@ -632,7 +632,7 @@ Partial Public Class WordTrainerForm
             ' Until the list holds the learner's saved results, Speichern adds them first, so the
             ' rewrite below keeps them.
             If Not CheckSchreibErgebnis Then mnuErgebnisSpeichern_Click(sender, e)
-            FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Output)
+            FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Output)
             For LineIndex = 0 To ListBox1.Items.Count - 1
                 ListBox1.SelectedIndex = LineIndex
                 Zeile = ListBox1.SelectedItem
@@ -677,7 +677,7 @@ Partial Public Class WordTrainerForm
 	Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
             ' This prints the saved file, not the list, which is why mnuDruckErgebnis_Click writes
             ' the list out before calling Print.
-            FileOpen(1, Laufwerk + "LANLEREX\Org\" + CStr(Me.Name) + ".txt", OpenMode.Input)
+            FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Input)
             LineIndex = 1
             Dim Schrift As New Font("Arial", 12, System.Drawing.FontStyle.Regular)
             While Not EOF(1)
@@ -695,8 +695,7 @@ Partial Public Class WordTrainerForm
 	End Sub
 	
 	Sub keypressed(ByVal o As Object, ByVal e As KeyPressEventArgs)
-		' ChrW(13) is the Enter key.
-		If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+		If e.KeyChar = ControlChars.Cr Then
 			' While Checkname is set, Enter takes the typed text as the learner's name. Me.Name
 			' then names the results file.
 			If Checkname = True Then

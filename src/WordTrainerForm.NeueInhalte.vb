@@ -437,7 +437,7 @@ Partial Public Class WordTrainerForm
                 ' Each item is read by selecting it. This moves the visible selection and raises
                 ' ListBox2_SelectedIndexChanged once per line.
                 ListBox2.SelectedIndex = ItemIndex
-                Zeile = CType(ListBox2.SelectedItem, String)
+                Zeile = ListBox2.SelectedItem
                 ' WriteLine puts each string in double quotes, so every line of the file is a
                 ' quoted string.
                 WriteLine(1, Zeile)

@@ -60,12 +60,10 @@ Partial Public Class WordTrainerForm
         If ItemIndex <= 1 Then
             Gegenstand = Gegenstand1
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
                 ' Flag 1 is SND_ASYNC, so the call returns at once. A later call replaces a sound
                 ' that is still playing. A missing file plays the system default sound rather
                 ' than raising an error.
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 ' Image.FromFile throws if the path is missing or is not an image. The file stays
@@ -93,10 +91,8 @@ Partial Public Class WordTrainerForm
             ' Wortlänge all use the new value.
             Gegenstand = Gegenstand2
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
                 ' This is asynchronous as in item 1 and stops a sound that is still playing.
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 ' The previous image is simply replaced in picWort.
@@ -117,9 +113,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand3
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild3)
@@ -136,9 +130,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand4
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild4)
@@ -155,9 +147,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand5
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild5)
@@ -175,9 +165,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand6
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild6)
@@ -194,9 +182,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand7
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild7)
@@ -213,9 +199,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand8
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild8)
@@ -232,9 +216,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand9
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild9)
@@ -251,9 +233,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand10
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild10)
@@ -270,9 +250,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand11
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild11)
@@ -289,9 +267,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand12
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild12)
@@ -308,9 +284,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand13
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild13)
@@ -327,9 +301,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand14
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild14)
@@ -346,9 +318,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand15
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild15)
@@ -365,9 +335,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand16
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild16)
@@ -384,9 +352,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand17
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild17)
@@ -403,9 +369,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand18
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild18)
@@ -422,9 +386,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand19
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild19)
@@ -441,9 +403,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand20
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild20)
@@ -460,9 +420,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand21
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild21)
@@ -479,9 +437,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand22
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild22)
@@ -498,9 +454,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand23
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild23)
@@ -517,9 +471,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand24
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild24)
@@ -536,9 +488,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand25
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild25)
@@ -555,9 +505,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand26
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild26)
@@ -574,9 +522,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand27
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild27)
@@ -593,9 +539,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand28
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild28)
@@ -612,9 +556,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand29
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild29)
@@ -633,9 +575,7 @@ Partial Public Class WordTrainerForm
             End If
             Gegenstand = Gegenstand30
             If SoundCheck = True Then
-                Dim SoundFile As String
-                SoundFile = Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav"
-                sndPlaySound(SoundFile, 1)
+                sndPlaySound(Laufwerk & "VTTN\S\" & CurrentSelection & "\" & Gegenstand & ".wav", 1)
             End If
             If IsWithoutPicture = False Then
                 picWort.Image = Image.FromFile(Bild30)

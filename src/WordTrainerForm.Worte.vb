@@ -275,8 +275,8 @@ Partial Public Class WordTrainerForm
 
     End Sub
     Sub txtWort_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        ' Chr(13) is the Enter key, which submits the current word.
-        If e.KeyChar = Chr(13) Then
+        ' Enter submits the current word.
+        If e.KeyChar = ControlChars.Cr Then
             AnzeigeA()
         End If
 

@@ -288,13 +288,13 @@ Partial Public Class WordTrainerForm
                 ' If more than one level flag is true, the later check wins, so schwer overrides
                 ' mittel and mittel overrides leicht.
                 If leicht = True Then
-                    Phase = 6
+                    Fehlergrenze = 6
                 End If
                 If mittel = True Then
-                    Phase = 3
+                    Fehlergrenze = 3
                 End If
                 If schwer = True Then
-                    Phase = 0
+                    Fehlergrenze = 0
                 End If
                 ' The input is compared against the prefix of the target with the same length. For
                 ' example, "Hau" against "Haus" compares Left("Haus", 3) = "Hau" and counts as
@@ -311,10 +311,10 @@ Partial Public Class WordTrainerForm
                             ListBox1.Items.Add(txtErgebnis.Text)
                             txtErgebnis.Text = ""
                         End If
-                        ' Phase is the number of mismatches allowed before Fehlermeldung. With
-                        ' schwer, Phase is 0, so the first mismatch makes LineTotal 1 and goes
+                        ' Fehlergrenze is the number of mismatches allowed before Fehlermeldung. With
+                        ' schwer, Fehlergrenze is 0, so the first mismatch makes LineTotal 1 and goes
                         ' straight to the error branch.
-                        If LineTotal <= Phase Then
+                        If LineTotal <= Fehlergrenze Then
                             If Korrekturschritt = 1 Then
                                 ' The order of the three Korrekturschritt checks matters. On a second miss
                                 ' this block sets 2, the block for 0 is then skipped, and the

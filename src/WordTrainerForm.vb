@@ -76,7 +76,7 @@ Partial Public Class WordTrainerForm
     Private AnzahlItems As Integer
     Private Zähler As Integer
     Private Trefferzähler As Integer
-    Private Phase As Integer
+    Private Fehlergrenze As Integer
     Private ItemIndex As Integer
     Private Wortlänge As Integer
     Private Eingabelänge As Integer
@@ -470,7 +470,7 @@ Partial Public Class WordTrainerForm
         MatchCounter = 1
         LineTotal = 0
         Antwortzahl = 0
-        Phase = 0
+        Fehlergrenze = 0
 
         'Laufwerk
         Korrekturschritt = 0

@@ -629,16 +629,19 @@ Partial Public Class WordTrainerForm
 	
 	Sub mnuDruckErgebnis_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
             ListBox1.Items.Add(txtErgebnis.Text)
-            ' Until the list holds the learner's saved results, Speichern adds them first, so the
-            ' rewrite below keeps them.
-            If Not CheckSchreibErgebnis Then mnuErgebnisSpeichern_Click(sender, e)
-            FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Output)
-            For LineIndex = 0 To ListBox1.Items.Count - 1
-                ListBox1.SelectedIndex = LineIndex
-                Zeile = ListBox1.SelectedItem
-                WriteLine(1, Zeile)
-            Next LineIndex
-            FileClose(1)
+            ' Until the list holds the learner's saved results, Speichern adds them and writes the
+            ' file; after that the list alone is written.
+            If Not CheckSchreibErgebnis Then
+                mnuErgebnisSpeichern_Click(sender, e)
+            Else
+                FileOpen(1, Laufwerk + "LANLEREX\Org\" + Me.Name + ".txt", OpenMode.Output)
+                For LineIndex = 0 To ListBox1.Items.Count - 1
+                    ListBox1.SelectedIndex = LineIndex
+                    Zeile = ListBox1.SelectedItem
+                    WriteLine(1, Zeile)
+                Next LineIndex
+                FileClose(1)
+            End If
             PrintDocument1.Print()
 	End Sub
 	

@@ -389,6 +389,7 @@ Partial Public Class WordTrainerForm
         'ListBox1
         '
         Me.ListBox1.AccessibleRole = System.Windows.Forms.AccessibleRole.List
+        Me.ListBox1.BackColor = System.Drawing.SystemColors.Window
         Me.ListBox1.Location = New System.Drawing.Point(144, 32)
         Me.ListBox1.MultiColumn = True
         Me.ListBox1.Name = "ListBox1"
